@@ -1,0 +1,91 @@
+Imports MySqlConnector
+
+Public Class NuevoUsuario
+    Dim connection As New MySqlConnection(Variables.cadenaConexion)
+    Dim simbriID As String
+    Dim email As String
+    Dim usernam As String
+    Dim forename As String
+    Dim countryID As String
+    Dim CountryIDint As Integer
+    Dim ISO As String
+    Dim idiva As String
+    Dim idvat As String
+    Dim avatar As String
+    Dim emailNuevo As String
+    Dim bandera As String
+    Dim pass1 As String
+    Dim pass2 As String
+    Dim passNueva As String
+    Dim cambiarPass As Boolean
+    Dim correoCorrecto As Boolean
+    Private Sub NuevoUsuario_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        PictureBox2.ImageLocation = "http://va-portal.example/imagenes/flags/ES.png"
+        Dim sqladp As New MySqlDataAdapter("SELECT country_id, short_name, iso2 FROM country_t", connection)
+        Dim dtTabla As New DataTable()
+        sqladp.Fill(dtTabla)
+
+        ComboBox1.DataSource = dtTabla
+        ' This is set before ValueMember, so the default of 0 picks the first row; the value must
+        ' be below the row count.
+        ComboBox1.SelectedIndex = CountryIDint
+
+        ComboBox1.ValueMember = "country_id"
+        ComboBox1.DisplayMember = "short_name"
+
+        ' Read only after ValueMember is set; before that, SelectedValue is the whole row, not
+        ' country_id.
+        countryID = ComboBox1.SelectedValue.ToString
+
+        Dim sqladp3 As New MySqlDataAdapter("SELECT iso2 FROM country_t WHERE country_id = @countryID", connection)
+        sqladp3.SelectCommand.Parameters.AddWithValue("@countryID", countryID.ToString())
+        Dim dtTabla3 As New DataTable()
+        sqladp3.Fill(dtTabla3)
+        ISO = dtTabla3(0)(0).ToString
+
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+        countryID = ComboBox1.SelectedValue.ToString
+        ' Lookup errors are swallowed, so ISO and the flag keep their previous values.
+        Try
+            Dim sqladp3 As New MySqlDataAdapter("SELECT iso2 FROM country_t WHERE country_id = @countryID", connection)
+            sqladp3.SelectCommand.Parameters.AddWithValue("@countryID", countryID.ToString())
+            Dim dtTabla3 As New DataTable()
+            sqladp3.Fill(dtTabla3)
+            ISO = dtTabla3(0)(0).ToString
+            PictureBox2.ImageLocation = "http://va-portal.example/imagenes/flags/" + ISO + ".png"
+
+        Catch ex As Exception
+        End Try
+    End Sub
+
+
+    Private Sub txtPass2_TextChanged(sender As Object, e As EventArgs) Handles txtPass2.TextChanged
+        pass1 = txtPass1.Text
+        pass2 = txtPass2.Text
+        ' Only edits to txtPass2 run this check, so changing txtPass1 afterwards leaves the old
+        ' hash in passNueva.
+        If pass1 <> pass2 Then
+            Label10.Visible = True
+        Else
+            Label10.Visible = False
+            passNueva = Funciones.GetHash(pass1)
+            cambiarPass = True
+        End If
+    End Sub
+
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        simbriID = txtSimbrief.Text
+        email = txtEmail.Text
+        usernam = txtNombre.Text
+        forename = txtApellidos.Text
+        idiva = txtIvao.Text
+        idvat = txtVatsim.Text
+        ' pass1 now holds the hash, and stays Nothing if the two boxes never matched.
+        pass1 = passNueva
+
+
+    End Sub
+End Class
