@@ -165,6 +165,7 @@ Public Class Carrera
         Icao = ComboBox1.SelectedValue.ToString
         ' Cells(0) is the id column, because LoadData selects id first.
         rutaID = DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells(0).Value.ToString
+        Rutas_carreraID = rutaID
         sql = "SELECT n_vuelo,origen,CiudadDEP,IATAdep,destino,CiudadDES,IATAdes,alternativo,distancia,bandOr,bandDes from rutas_carrera WHERE id = @id order by destino ASC"
         Dim cmd As New MySqlConnector.MySqlDataAdapter(sql, connection)
         cmd.SelectCommand.Parameters.AddWithValue("@id", rutaID)

@@ -73,7 +73,7 @@ Public Class FormPrincipal
 
     Private Sub btnSimbrief_Click(sender As Object, e As EventArgs) Handles btnSimbrief.Click
         Dim key As String = Pdf
-        Dim p As New System.Diagnostics.Process()
+        Dim p As New Process()
         p.StartInfo.FileName = key
         ' .NET 6 defaults this to False; True lets the document open in its associated
         ' application.

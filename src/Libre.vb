@@ -283,7 +283,7 @@ Public Class Libre
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Protected Overridable Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Try
             Dim NumUsuario As Integer = CInt(UserID)
 

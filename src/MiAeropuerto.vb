@@ -43,11 +43,12 @@ Public Class MiAeropuerto
             Dim pagoCombustibleKilo As Double = 0.1
             ' The sign makes the fuel cost a debit: 250 NM × 0.1 = 25, stored as -25.
             Dim totalCombustible As Double = Math.Round(distancia * pagoCombustibleKilo * -1)
-            ' MiAeropuerto1 still holds the previous airport here, because this method never
-            ' assigns it.
+            ' MiAeropuerto1 still holds the previous airport here; it takes the new one once the
+            ' entry is stored, so Carrera and CarreraSimbiref open at the new airport.
             Dim concepto = "Traslado de " & MiAeropuerto1 & " a " & icao & " - " & distancia.ToString & " Millas  " & totalCombustible.ToString
             Dim timereport As String = TimeUTC()
             MYSQL.Actualizar("INSERT INTO cuentas (userID,timereport,valor,concepto) VALUES (" & UserID & "," & timereport & "," & totalCombustible & ",'" & MySqlHelper.EscapeString(concepto) & "')")
+            MiAeropuerto1 = icao
             Label5.Visible = True
             Label5.Text = concepto
         Else

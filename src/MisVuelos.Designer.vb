@@ -32,6 +32,7 @@ Partial Class MisVuelos
         ' 
         ' DataGridView1
         ' 
+        DataGridView1.AllowUserToAddRows = False
         DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         DataGridView1.BackgroundColor = Color.FromArgb(CByte(31), CByte(30), CByte(68))
         DataGridView1.BorderStyle = BorderStyle.None

@@ -61,6 +61,12 @@ Public Class NuevoUsuario
     End Sub
 
 
+    Private Sub txtPass1_TextChanged(sender As Object, e As EventArgs) Handles txtPass1.TextChanged
+        ' The confirmation box shows once a password is typed.
+        txtPass2.Visible = True
+        Label7.Visible = True
+    End Sub
+
     Private Sub txtPass2_TextChanged(sender As Object, e As EventArgs) Handles txtPass2.TextChanged
         pass1 = txtPass1.Text
         pass2 = txtPass2.Text
@@ -85,7 +91,20 @@ Public Class NuevoUsuario
         idvat = txtVatsim.Text
         ' pass1 now holds the hash, and stays Nothing if the two boxes never matched.
         pass1 = passNueva
+        If pass1 Is Nothing Then
+            Label10.Visible = True
+            Return
+        End If
 
+        ' The new pilot is stored, and this run goes on as that pilot.
+        UserID = MysqlLeerInt("INSERT INTO user (nombre,apellidos,email,simbriefID,vatsimID,ivaoID,country_id,iso,password) " &
+                              "VALUES (@nombre,@apellidos,@email,@simbriefID,@vatsimID,@ivaoID,@country_id,@iso,@password); SELECT LAST_INSERT_ID()",
+                              New MySqlParameter("@nombre", usernam), New MySqlParameter("@apellidos", forename), New MySqlParameter("@email", email),
+                              New MySqlParameter("@simbriefID", simbriID), New MySqlParameter("@vatsimID", idvat), New MySqlParameter("@ivaoID", idiva),
+                              New MySqlParameter("@country_id", countryID), New MySqlParameter("@iso", ISO), New MySqlParameter("@password", pass1)).ToString
+        FunInicio()
+        AbrirPanel(Of Inicio)()
+        Me.Close()
 
     End Sub
 End Class

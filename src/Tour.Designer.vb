@@ -30,6 +30,7 @@ Partial Class Tour
         ' 
         ' DataGridView1
         ' 
+        DataGridView1.AllowUserToAddRows = False
         DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCellsExceptHeader
         DataGridView1.BackgroundColor = Color.FromArgb(CByte(31), CByte(30), CByte(68))
         DataGridView1.BorderStyle = BorderStyle.None

@@ -23,7 +23,7 @@ Public Class Tour
         End If
     End Sub
 
-    Private Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
+    Protected Overridable Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
         ' Column 0 is id because the query selects it first; TourID must be set before Tour2
         ' opens.
         TourID = DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells(0).Value.ToString
