@@ -31,11 +31,11 @@ cp stubs/XSNacars "$salida/../XSNacars/XSNacars.exe"
 puerto=8085
 mono stubs/Portal/bin/salida/Portal.exe $puerto "$conexion" &
 portal=$!
-trap 'kill $portal' EXIT
+trap 'kill $portal 2>/dev/null || true' EXIT
 export http_proxy=http://127.0.0.1:$puerto PATH="$PWD/stubs:$PATH" MONO_IOMAP=all
 if [ "${1:-}" = test ]; then
   openbox &
-  trap 'kill $portal $!' EXIT
+  trap 'kill $portal $! 2>/dev/null || true' EXIT
   dotnet test tests --no-build "${@:2}"
 else
   mono "$salida/SydeRia.exe"

@@ -41,9 +41,9 @@ Public Module Funciones
         Return MysqlLeerInt("SELECT COUNT(*) FROM airports WHERE ident = @ident", New MySqlParameter("@ident", ident)) > 0
     End Function
 
-    ''' <summary>Great-circle distance: "N"c gives nautical miles, "K"c kilometres, anything else statute miles.</summary>
+    ''' <summary>Great-circle distance: "N"c gives nautical miles, anything else kilometres.</summary>
     Public Function distance(lat1 As Double, lon1 As Double, lat2 As Double, lon2 As Double, unit As Char) As Double
-        Dim radio As Double = If(unit = "N"c, 3440.065, If(unit = "K"c, 6371.0, 3958.8))
+        Dim radio As Double = If(unit = "N"c, 3440.065, 6371.0)
         Dim a = Math.Sin((lat2 - lat1) * Math.PI / 360) ^ 2 +
                 Math.Cos(lat1 * Math.PI / 180) * Math.Cos(lat2 * Math.PI / 180) * Math.Sin((lon2 - lon1) * Math.PI / 360) ^ 2
         Return 2 * radio * Math.Asin(Math.Sqrt(a))

@@ -67,6 +67,7 @@ Public Class TourSimbrief2
 #Region "DISPONIBLIDAD DE AERONAVE"
         ContarComprados = MYSQL.MysqlLeerInt("SELECT COUNT(*) as contar from flota WHERE icao = '" & Icao & "' and propiedad = " & Variables.UserID & " and reservado = 0")
         rutaID = DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells("id").Value.ToString
+        Variables.RutaTourID = rutaID
         Label9.Text = Variables.N_vuelo
 
 

@@ -89,6 +89,21 @@ Public Module Ui
         Return DirectCast(FormPrincipal.PanelContenedor.Controls(0), Form)
     End Function
 
+    ''' <summary>Opens the Volar menu.</summary>
+    Public Function MenuVolar() As Volar
+        FormPrincipal.btnVolsr.PerformClick()
+        Return DirectCast(Panel(), Volar)
+    End Function
+
+    ''' <summary>Waits for a planning-page booking: Reserva opens and the menu switches.</summary>
+    Public Sub EsperarReserva()
+        Assert.True(Esperar(Function() TypeOf Panel() Is Reserva), "Reserva did not open")
+        EnUi(Sub()
+                 Assert.False(FormPrincipal.btnVolsr.Enabled)
+                 Assert.True(FormPrincipal.btnXSNacars.Enabled And FormPrincipal.btnSimbrief.Enabled)
+             End Sub)
+    End Sub
+
     ''' <summary>Raises a control's event as the user's mouse does, by name: "Click", "MouseMove".</summary>
     Public Sub Raton(control As Control, evento As String)
         Dim argumentos As EventArgs = If(evento = "Click", EventArgs.Empty, New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))

@@ -17,25 +17,33 @@ Module Portal
         Dim servidor As New TcpListener(IPAddress.Loopback, CInt(args(0)))
         servidor.Start()
         Do
-            Using cliente = servidor.AcceptTcpClient(), flujo = cliente.GetStream()
-                Dim lector As New IO.StreamReader(flujo)
-                ' The request line names the target in full when it comes as a proxy request.
-                Dim destino = New Uri(New Uri("http://localhost/"), lector.ReadLine().Split(" "c)(1))
-                Do While lector.ReadLine() <> ""
-                Loop
-                Dim tipo = "text/html; charset=utf-8", estado = "200 OK", cuerpo As Byte()
+            Using cliente = servidor.AcceptTcpClient()
                 Try
-                    cuerpo = Atender(destino, tipo)
+                    Servir(cliente.GetStream())
                 Catch ex As Exception
-                    estado = "500 Error"
-                    cuerpo = Text.Encoding.UTF8.GetBytes(ex.Message)
+                    ' A client that goes away, or asks for nothing, ends only its own connection.
                 End Try
-                If cuerpo Is Nothing Then estado = "404 Not Found" : cuerpo = {}
-                Dim cabecera = Text.Encoding.ASCII.GetBytes($"HTTP/1.0 {estado}{vbCrLf}Content-Type: {tipo}{vbCrLf}Content-Length: {cuerpo.Length}{vbCrLf}Connection: close{vbCrLf}{vbCrLf}")
-                flujo.Write(cabecera, 0, cabecera.Length)
-                flujo.Write(cuerpo, 0, cuerpo.Length)
             End Using
         Loop
+    End Sub
+
+    Private Sub Servir(flujo As IO.Stream)
+        Dim lector As New IO.StreamReader(flujo)
+        ' The request line names the target in full when it comes as a proxy request.
+        Dim destino = New Uri(New Uri("http://localhost/"), lector.ReadLine().Split(" "c)(1))
+        Do While lector.ReadLine() <> ""
+        Loop
+        Dim tipo = "text/html; charset=utf-8", estado = "200 OK", cuerpo As Byte()
+        Try
+            cuerpo = Atender(destino, tipo)
+        Catch ex As Exception
+            estado = "500 Error"
+            cuerpo = Text.Encoding.UTF8.GetBytes(ex.Message)
+        End Try
+        If cuerpo Is Nothing Then estado = "404 Not Found" : cuerpo = {}
+        Dim cabecera = Text.Encoding.ASCII.GetBytes($"HTTP/1.0 {estado}{vbCrLf}Content-Type: {tipo}{vbCrLf}Content-Length: {cuerpo.Length}{vbCrLf}Connection: close{vbCrLf}{vbCrLf}")
+        flujo.Write(cabecera, 0, cabecera.Length)
+        flujo.Write(cuerpo, 0, cuerpo.Length)
     End Sub
 
     Private Function Atender(destino As Uri, ByRef tipo As String) As Byte()
