@@ -33,7 +33,7 @@ Partial Class MiCuenta
         ' 
         ' DataGridView1
         ' 
-        DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
+        DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
         DataGridView1.BackgroundColor = Color.FromArgb(CByte(31), CByte(30), CByte(68))
         DataGridView1.BorderStyle = BorderStyle.None
         DataGridViewCellStyle5.Alignment = DataGridViewContentAlignment.MiddleCenter

@@ -83,7 +83,8 @@ Module Portal
         End Select
         If Not destino.AbsolutePath.StartsWith("/imagenes/flags/") Then Return Nothing
         tipo = "image/png"
-        Using imagen As New Drawing.Bitmap(24, 16), datos As New IO.MemoryStream()
+        Using imagen As New Drawing.Bitmap(24, 16), pincel = Drawing.Graphics.FromImage(imagen), datos As New IO.MemoryStream()
+            pincel.Clear(Drawing.Color.Gainsboro)
             imagen.Save(datos, Drawing.Imaging.ImageFormat.Png)
             Return datos.ToArray()
         End Using
