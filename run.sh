@@ -18,8 +18,8 @@ mysql -e "CREATE DATABASE IF NOT EXISTS syderia; CREATE USER IF NOT EXISTS 'syde
 mysql syderia -e "SELECT 1 FROM user LIMIT 1" >/dev/null 2>&1 || cat db/schema.sql db/datos.sql | mysql syderia
 
 proyecto=src
-[ "${1:-}" = test ] && proyecto=tests
-dotnet build "$proyecto" -nologo -v q
+dotnet build src -nologo -v q
+[ "${1:-}" = test ] && proyecto=tests && dotnet build tests -nologo -v q
 dotnet build stubs/Portal -nologo -v q -o stubs/Portal/bin/salida
 salida=$proyecto/bin/Debug/net48
 # Mono loads a library named user32.DLL beside the program before its own.
