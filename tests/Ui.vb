@@ -22,6 +22,8 @@ Public Module Ui
         If hilo Is Nothing Then
             hilo = New Thread(Sub()
                                   AddHandler Application.ThreadException, Sub(o, e) errorUi = e.Exception
+                                  Dim cerrar As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+                                  AddHandler cerrar.Tick, AddressOf CerrarMensajes
                                   For Each paso In pasos.GetConsumingEnumerable()
                                       paso()
                                   Next
@@ -55,8 +57,6 @@ Public Module Ui
         DeCarreraSimbrief = False
         Mensajes.Clear()
         EnUi(Sub()
-                 Dim cerrar As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
-                 AddHandler cerrar.Tick, AddressOf CerrarMensajes
                  FormPrincipal.Close()
                  FormPrincipal.Show()
              End Sub)
