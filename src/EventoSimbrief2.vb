@@ -139,6 +139,7 @@ Public Class EventoSimbrief2
             LongOrigen = tabla(0)(3).ToString
             AeropuertoOrigen = True
         Else
+            LabelOrigen.Visible = True
             LabelOrigen.Text = "Error: El aeropuerto no exite"
         End If
         If ComprobarIcao(destino) = True Then
@@ -152,6 +153,7 @@ Public Class EventoSimbrief2
             LongDestino = CDbl(tabla(0)(3)).ToString
             AeropuertoDestino = True
         Else
+            LabelDestino.Visible = True
             LabelDestino.Text = "Error: El aeropuerto no exite"
         End If
         ' Distance and time are shown, and Enviar enabled, only when both airports were found.

@@ -185,6 +185,7 @@ Public Class Libre
         Else
 
 
+            LabelOrigen.Visible = True
             LabelOrigen.Text = "Error: El aeropuerto no exite"
 
         End If
@@ -205,6 +206,7 @@ Public Class Libre
             comprobado_destino = True
         Else
 
+            LabelDestino.Visible = True
             LabelDestino.Text = "Error: El aeropuerto no exite"
 
         End If
