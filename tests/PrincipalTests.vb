@@ -115,11 +115,7 @@ Public Class PrincipalTests
     Public Sub MiSimbrief_AbreElPlanDeVueloDeLaReserva()
         Iniciar()
         Reservar()
-        Dim pagina = IO.Path.GetTempFileName()
-        IO.File.Delete(pagina)
-        Environment.SetEnvironmentVariable("SYDERIA_NAVEGADOR", pagina)
-        EnUi(Sub() FormPrincipal.btnSimbrief.PerformClick())
-        Assert.True(Esperar(Function() IO.File.Exists(pagina) AndAlso IO.File.ReadAllText(pagina).Contains("Plan de vuelo GALROTIA01L")))
+        AbrirMiSimbrief("Plan de vuelo GALROTIA01L")
     End Sub
 
     <Fact>

@@ -104,6 +104,15 @@ Public Module Ui
              End Sub)
     End Sub
 
+    ''' <summary>Clicks Mi Simbrief and waits until the browser stand-in holds a page with texto.</summary>
+    Public Sub AbrirMiSimbrief(texto As String)
+        Dim pagina = IO.Path.GetTempFileName()
+        IO.File.Delete(pagina)
+        Environment.SetEnvironmentVariable("SYDERIA_NAVEGADOR", pagina)
+        EnUi(Sub() FormPrincipal.btnSimbrief.PerformClick())
+        Assert.True(Esperar(Function() IO.File.Exists(pagina) AndAlso IO.File.ReadAllText(pagina).Contains(texto)), "Mi Simbrief did not open " & texto)
+    End Sub
+
     ''' <summary>Raises a control's event as the user's mouse does, by name: "Click", "MouseMove".</summary>
     Public Sub Raton(control As Control, evento As String)
         Dim argumentos As EventArgs = If(evento = "Click", EventArgs.Empty, New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))

@@ -30,7 +30,9 @@ Public Class VolarTests
                  libre.TextBoxAltitud.Text = "350"
                  libre.Button1.PerformClick()
                  Assert.Equal("Error: El aeropuerto no exite", libre.LabelDestino.Text)
+                 Assert.True(libre.LabelDestino.Visible)
                  Assert.False(libre.Button2.Visible)
+                 Assert.Null(Sql(Reserva, 1))
                  libre.TextBoxDestino.Text = "lebl"
                  libre.Button1.PerformClick()
                  Assert.Equal("261 Millas - 0:34 Horas", libre.LabelDistancia.Text)
@@ -63,6 +65,8 @@ Public Class VolarTests
              End Sub)
         EsperarReserva()
         Assert.Equal("libre|GALROTIA01L|EC-GRA|LEMD|LEBL|", Sql(Reserva, 1))
+        ' Mi Simbrief straight after the planning page, with no Inicio in between.
+        AbrirMiSimbrief("Plan de vuelo GALROTIA01L")
     End Sub
 
     <Fact>
@@ -94,8 +98,13 @@ Public Class VolarTests
                  Assert.Equal(2, lista.DataGridView1.Rows.Count)
                  ClicFila(lista.DataGridView1, 1)
                  Dim plan = DirectCast(Panel(), EventoSimbrief2)
-                 plan.TextBoxOrigen.Text = "lemd"
+                 plan.TextBoxOrigen.Text = "lexx"
                  plan.TextBoxDestino.Text = "lepa"
+                 plan.Button1.PerformClick()
+                 Assert.True(plan.LabelOrigen.Visible)
+                 Assert.Equal("Error: El aeropuerto no exite", plan.LabelOrigen.Text)
+                 Assert.False(plan.Button2.Visible)
+                 plan.TextBoxOrigen.Text = "lemd"
                  plan.Button1.PerformClick()
                  plan.Button2.PerformClick()
              End Sub)
