@@ -25,12 +25,13 @@ Public Class Carrera
             cmd.SelectCommand.Parameters.AddWithValue("@aeropuerto", MiAeropuerto1)
             Dim table As New DataTable()
             cmd.Fill(table)
-            ComboBox1.DataSource = table
             ' The COUNT above uses the same filter, so this Else branch runs only if the matching
             ' rows changed between the two queries.
             If table.Rows.Count > 0 Then
                 ComboBox1.ValueMember = "icao"
                 ComboBox1.DisplayMember = "icao"
+                ' Bound after ValueMember, so ComboBox1_SelectedIndexChanged reads the icao text.
+                ComboBox1.DataSource = table
                 ' ValueMember must be set before SelectedValue is read; otherwise SelectedValue is
                 ' the whole row rather than the icao text.
                 Icao = ComboBox1.SelectedValue.ToString
@@ -42,7 +43,7 @@ Public Class Carrera
                 Me.Close()
             End If
             'Comprobar si hay aviones comprados disponibles
-            ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and aeropuerto = @aeropuerto",
+            ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and hangar = 0 and aeropuerto = @aeropuerto",
                                          New MySqlConnector.MySqlParameter("@icao", Icao),
                                          New MySqlConnector.MySqlParameter("@propiedad", UserID),
                                          New MySqlConnector.MySqlParameter("@aeropuerto", MiAeropuerto1))
@@ -108,7 +109,7 @@ Public Class Carrera
         Panel1.Visible = False
         LoadData()
         'Comprobar si hay aviones comprados disponibles
-        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and aeropuerto = @aeropuerto",
+        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and hangar = 0 and aeropuerto = @aeropuerto",
                                      New MySqlConnector.MySqlParameter("@icao", Icao),
                                      New MySqlConnector.MySqlParameter("@propiedad", UserID),
                                      New MySqlConnector.MySqlParameter("@aeropuerto", MiAeropuerto1))

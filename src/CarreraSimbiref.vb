@@ -52,7 +52,7 @@ Public Class CarreraSimbiref
                 LoadData()
                 Panel1.Visible = False
 
-                ContarComprados = ContarFilas("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and aeropuerto = @aeropuerto",
+                ContarComprados = ContarFilas("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and hangar = 0 and aeropuerto = @aeropuerto",
                                               "@icao", Icao, "@propiedad", UserID, "@aeropuerto", MiAeropuerto1)
 
                 If (ContarComprados > 0) Then
@@ -103,6 +103,7 @@ Public Class CarreraSimbiref
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -117,7 +118,7 @@ Public Class CarreraSimbiref
 
         LoadData()
 
-        ContarComprados = ContarFilas("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and aeropuerto = @aeropuerto",
+        ContarComprados = ContarFilas("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and hangar = 0 and aeropuerto = @aeropuerto",
                                       "@icao", Icao, "@propiedad", UserID, "@aeropuerto", MiAeropuerto1)
 
         If (ContarComprados > 0) Then
@@ -287,6 +288,11 @@ Public Class CarreraSimbiref
         dataadapter5.SelectCommand.Parameters.AddWithValue("@id", FlotaID)
         Dim table5 As New DataTable
         dataadapter5.Fill(table5)
+        ' FlotaID 0 finds no row: no aircraft of this type is available.
+        If table5.Rows.Count = 0 Then
+            MessageBox.Show("No hay aeronave disponible")
+            Exit Sub
+        End If
 
         tipoSimbrief1 = Icao
         matricula = table5(0)(0).ToString

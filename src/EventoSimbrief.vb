@@ -7,6 +7,8 @@ Public Class EventoSimbrief
     End Sub
 
     Private Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
+        ' With no events the grid is empty and there is nothing to open.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         EventosID = DataGridView1.CurrentRow.Cells(0).Value.ToString
         AbrirPanel(Of EventoSimbrief2)()
         Me.Close()

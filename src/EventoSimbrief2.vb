@@ -18,13 +18,13 @@ Public Class EventoSimbrief2
         ComboBox1.DataSource = tabla
         ComboBox1.ValueMember = "icao"
         ComboBox1.DisplayMember = "icao"
-        ' Binding selects the first row, so Icao starts as the alphabetically first free type; at
-        ' least one row is needed here.
-        Icao = ComboBox1.SelectedValue.ToString()
+        ' Binding selects the first row, so Icao starts as the alphabetically first free type; with
+        ' none, Icao is Nothing and no aircraft is found.
+        Icao = ComboBox1.SelectedValue?.ToString()
 
         ' An owned aircraft of this type takes priority; the pilot chooses among them instead of
         ' being given a rental.
-        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @userID and reservado = 0", New MySqlParameter("@icao", Icao), New MySqlParameter("@userID", UserID))
+        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @userID and reservado = 0 and hangar = 0", New MySqlParameter("@icao", Icao), New MySqlParameter("@userID", UserID))
         If ContarComprados > 0 Then
             ComboBox2.Visible = True
             Dim adapder1 = New MySqlDataAdapter("SELECT id,matricula FROM flota WHERE reservado = 0 and hangar = 0 and propiedad = @userID and icao = @icao order by matricula ASC", connection)
@@ -76,7 +76,7 @@ Public Class EventoSimbrief2
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         Icao = ComboBox1.SelectedValue.ToString()
-        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @userID and reservado = 0", New MySqlParameter("@icao", Icao), New MySqlParameter("@userID", UserID))
+        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @userID and reservado = 0 and hangar = 0", New MySqlParameter("@icao", Icao), New MySqlParameter("@userID", UserID))
         If ContarComprados > 0 Then
             ComboBox2.Visible = True
             Label3.Visible = True
@@ -157,6 +157,7 @@ Public Class EventoSimbrief2
             LabelDestino.Text = "Error: El aeropuerto no exite"
         End If
         ' Distance and time are shown, and Enviar enabled, only when both airports were found.
+        Button2.Visible = False
         If AeropuertoOrigen = True And AeropuertoDestino = True Then
             Button2.Visible = True
             TextBoxOrigen.Text = origen

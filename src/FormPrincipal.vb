@@ -19,11 +19,13 @@ Public Class FormPrincipal
     ''' <summary>
     ''' The window has no border, so dragging the title bar sends WM_SYSCOMMAND (&amp;H112) with
     ''' SC_MOVE plus HTCAPTION (&amp;HF012); capture is released first so the system move loop gets
-    ''' the mouse.
+    ''' the mouse. Only a move with the left button held is a drag; a plain hover moves nothing.
     ''' </summary>
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
-        ReleaseCapture()
-        SendMessage(Handle, &H112, &HF012, 0)
+        If e.Button = MouseButtons.Left Then
+            ReleaseCapture()
+            SendMessage(Handle, &H112, &HF012, 0)
+        End If
     End Sub
 
     Private Sub btnCerrar_Click(sender As Object, e As EventArgs) Handles btnCerrar.Click

@@ -25,9 +25,10 @@ Public Class Libre
         ComboBox1.DataSource = dt
         ComboBox1.ValueMember = "icao"
         ComboBox1.DisplayMember = "icao"
-        Icao = ComboBox1.SelectedValue.ToString
+        ' With no free aircraft the list is empty and Icao is Nothing.
+        Icao = ComboBox1.SelectedValue?.ToString
 
-        ContarComprados = MysqlLeerInt("SELECT COUNT(*) as contar from flota WHERE icao = '" & Icao & "' and propiedad = " & UserID & " and reservado = 0")
+        ContarComprados = MysqlLeerInt("SELECT COUNT(*) as contar from flota WHERE icao = '" & Icao & "' and propiedad = " & UserID & " and reservado = 0 and hangar = 0")
 
         If ContarComprados > 0 Then
 
@@ -66,13 +67,16 @@ Public Class Libre
                 ' for rentals.
                 Label1.Visible = True
                 Label1.Text = dt2(0)(1).ToString
+                Panel1.Visible = True
 
 
             Else
 
                 ' FlotaID 0 means no aircraft is available for this type.
                 FlotaID = 0
+                Label1.Visible = True
                 Label1.Text = "No hay aeronave disponible"
+                Panel1.Visible = False
 
             End If
 
@@ -84,7 +88,7 @@ Public Class Libre
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
 
         Icao = ComboBox1.SelectedValue.ToString
-        ContarComprados = MysqlLeerInt("SELECT COUNT(*) as contar from flota WHERE icao = '" & Icao & "' and propiedad = " & UserID & " and reservado = 0")
+        ContarComprados = MysqlLeerInt("SELECT COUNT(*) as contar from flota WHERE icao = '" & Icao & "' and propiedad = " & UserID & " and reservado = 0 and hangar = 0")
 
         If ContarComprados > 0 Then
 
@@ -213,6 +217,7 @@ Public Class Libre
 
         ' "=" binds tighter than And, so this reads as origen And (destino = True). For Booleans
         ' that equals requiring both checks.
+        Button2.Visible = False
         If comprobado_origen And comprobado_destino = True Then
 
             Button2.Visible = True
@@ -252,9 +257,9 @@ Public Class Libre
 
             ' Values under 1000 are read as a flight level and get two zeros appended, so "350"
             ' becomes "35000". Values of 1000 or more stay as typed, so pressing Comprobar again
-            ' does not append twice.
-            Dim MenorAlt As Integer = CInt(Altitud)
-            If MenorAlt < 1000 Then
+            ' does not append twice; an empty altitude stays empty.
+            Dim MenorAlt As Integer
+            If Integer.TryParse(Altitud, MenorAlt) AndAlso MenorAlt < 1000 Then
 
                 Altitud = Altitud & "00"
                 TextBoxAltitud.Text = Altitud

@@ -22,9 +22,9 @@ Public Class LibreSimbrief
         ComboBox1.ValueMember = "icao"
         ComboBox1.DisplayMember = "icao"
         ' Load repeats the selection logic of ComboBox1_SelectedIndexChanged, so a change to one
-        ' must be made in the other.
-        Icao = ComboBox1.SelectedValue.ToString
-        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0", New MySqlParameter("@icao", Icao), New MySqlParameter("@propiedad", UserID))
+        ' must be made in the other. With no free aircraft the list is empty and Icao is Nothing.
+        Icao = ComboBox1.SelectedValue?.ToString
+        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and hangar = 0", New MySqlParameter("@icao", Icao), New MySqlParameter("@propiedad", UserID))
         If ContarComprados > 0 Then
             ComboBox2.Visible = True
             Dim adp As New MySqlDataAdapter("SELECT id,matricula FROM flota WHERE reservado = 0 and hangar = 0 and propiedad = @propiedad and icao = @icao order by matricula ASC", connection)
@@ -55,10 +55,12 @@ Public Class LibreSimbrief
                 FlotaID = dst(0)(0).ToString
                 Label1.Visible = True
                 Label1.Text = dst(0)(1).ToString
+                Panel1.Visible = True
             Else
                 ' FlotaID 0 means no aircraft, and the panel is hidden so Comprobar and Enviar
                 ' cannot be used.
                 FlotaID = 0
+                Label1.Visible = True
                 Label1.Text = "No hay aeronave disponible"
                 Panel1.Visible = False
             End If
@@ -67,7 +69,7 @@ Public Class LibreSimbrief
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         Icao = ComboBox1.SelectedValue.ToString
-        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0", New MySqlParameter("@icao", Icao), New MySqlParameter("@propiedad", UserID))
+        ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @propiedad and reservado = 0 and hangar = 0", New MySqlParameter("@icao", Icao), New MySqlParameter("@propiedad", UserID))
         If ContarComprados > 0 Then
             ComboBox2.Visible = True
             Label3.Visible = True
@@ -97,6 +99,8 @@ Public Class LibreSimbrief
                 Panel1.Visible = True
             Else
                 FlotaID = 0
+                ComboBox2.Visible = False
+                Label1.Visible = True
                 Label1.Text = "No hay aeronave disponible"
                 Panel1.Visible = False
             End If
@@ -153,6 +157,7 @@ Public Class LibreSimbrief
         End If
 
 
+        Button2.Visible = False
         If Correcto1 = True And Correcto2 = True Then
             ' Enviar appears only after both airports were found, so Button2_Click always has the
             ' origin and destination checked here.

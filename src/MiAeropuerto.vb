@@ -52,11 +52,13 @@ Public Class MiAeropuerto
             Label5.Visible = True
             Label5.Text = concepto
         Else
+            ' An invalid code keeps this screen, and its flag, until a valid one is entered.
             Label4.Visible = True
+            Exit Sub
         End If
 
-        ' This runs whether or not the code was valid. Each flag is cleared before its panel
-        ' opens, so a later open of this screen does not redirect again.
+        ' This runs once the airport has changed. Each flag is cleared before its panel opens, so a
+        ' later open of this screen does not redirect again.
         If DeCarrera = True Then
             DeCarrera = False
             AbrirPanel(Of Carrera)()

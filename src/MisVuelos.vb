@@ -36,9 +36,11 @@ Public Class MisVuelos
 
     End Sub
 
-    Private Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
-        ' VueloID is set from the clicked row before the details panel opens.
-        VueloID = DataGridView1.Rows.Item(DataGridView1.CurrentRow.Index).Cells(0).Value.ToString()
+    Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
+        ' VueloID is set from the clicked row before the details panel opens; a click on the
+        ' column headers (row -1) or below the rows opens nothing.
+        If e.RowIndex < 0 Then Exit Sub
+        VueloID = DataGridView1.Rows.Item(e.RowIndex).Cells(0).Value.ToString()
         AbrirPanel(Of MisVuelos2)()
     End Sub
 End Class

@@ -20,7 +20,6 @@ Public Class NuevoUsuario
     Dim cambiarPass As Boolean
     Dim correoCorrecto As Boolean
     Private Sub NuevoUsuario_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        PictureBox2.ImageLocation = "http://va-portal.example/imagenes/flags/ES.png"
         Dim sqladp As New MySqlDataAdapter("SELECT country_id, short_name, iso2 FROM country_t", connection)
         Dim dtTabla As New DataTable()
         sqladp.Fill(dtTabla)
@@ -42,6 +41,8 @@ Public Class NuevoUsuario
         Dim dtTabla3 As New DataTable()
         sqladp3.Fill(dtTabla3)
         ISO = dtTabla3(0)(0).ToString
+        ' The flag is the selected country's.
+        PictureBox2.ImageLocation = "http://va-portal.example/imagenes/flags/" + ISO + ".png"
 
     End Sub
 
@@ -65,15 +66,18 @@ Public Class NuevoUsuario
         ' The confirmation box shows once a password is typed.
         txtPass2.Visible = True
         Label7.Visible = True
+        ' Once a confirmation is typed, an edit here is checked against it again.
+        If txtPass2.Text <> "" Then txtPass2_TextChanged(sender, e)
     End Sub
 
     Private Sub txtPass2_TextChanged(sender As Object, e As EventArgs) Handles txtPass2.TextChanged
         pass1 = txtPass1.Text
         pass2 = txtPass2.Text
-        ' Only edits to txtPass2 run this check, so changing txtPass1 afterwards leaves the old
-        ' hash in passNueva.
+        ' While the boxes differ there is no hash to store.
         If pass1 <> pass2 Then
             Label10.Visible = True
+            passNueva = Nothing
+            cambiarPass = False
         Else
             Label10.Visible = False
             passNueva = Funciones.GetHash(pass1)
@@ -89,7 +93,7 @@ Public Class NuevoUsuario
         forename = txtApellidos.Text
         idiva = txtIvao.Text
         idvat = txtVatsim.Text
-        ' pass1 now holds the hash, and stays Nothing if the two boxes never matched.
+        ' pass1 now holds the hash, and is Nothing unless the two boxes match.
         pass1 = passNueva
         If pass1 Is Nothing Then
             Label10.Visible = True

@@ -34,9 +34,9 @@ Public Class Tour2
         ComboBox1.DataSource = dt1
         ComboBox1.ValueMember = "icao"
         ComboBox1.DisplayMember = "icao"
-        ' Read again after ValueMember is set, so Icao holds the icao text of the first entry. At
-        ' least one type must be listed.
-        Icao = ComboBox1.SelectedValue.ToString
+        ' Read again after ValueMember is set, so Icao holds the icao text of the first entry. With
+        ' no type listed, Icao is Nothing and no aircraft is found.
+        Icao = ComboBox1.SelectedValue?.ToString
 
         LoadData()
     End Sub
@@ -66,10 +66,12 @@ Public Class Tour2
     End Sub
 
     Private Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
+        ' With every leg flown the grid is empty and there is nothing to show.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Panel1.Visible = True
         ' If the pilot owns a free aircraft of the chosen type, one of those is used; otherwise a
         ' rental is looked for.
-        Dim cnContar As New MySqlDataAdapter("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @userID and reservado = 0", connection)
+        Dim cnContar As New MySqlDataAdapter("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @userID and reservado = 0 and hangar = 0", connection)
         cnContar.SelectCommand.Parameters.AddWithValue("@icao", Icao)
         cnContar.SelectCommand.Parameters.AddWithValue("@userID", UserID)
         Dim dtContar As New DataTable
@@ -159,7 +161,17 @@ Public Class Tour2
         Icao = ComboBox1.SelectedValue.ToString
     End Sub
 
+    Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
+        ' The owned aircraft the pilot picks replaces the first one.
+        FlotaID = ComboBox2.SelectedValue.ToString
+    End Sub
+
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        ' FlotaID 0: no aircraft of this type is available to book.
+        If FlotaID = "0" Then
+            MessageBox.Show("No hay aeronave disponible")
+            Exit Sub
+        End If
         If TextBoxRuta.Text <> "" Then
             Combustible = TextBoxCombustible.Text
             Ruta = TextBoxRuta.Text.ToUpper
@@ -168,7 +180,10 @@ Public Class Tour2
             Dim valor As Integer
             ' Altitude must be a non-empty number. Values under 1000 are taken as hundreds of
             ' feet, for example 350 becomes "35000".
-            valor = CInt(Altitud)
+            If Not Integer.TryParse(Altitud, valor) Then
+                MessageBox.Show("Faltan datos que insertar")
+                Exit Sub
+            End If
             If valor < 1000 Then
                 Altitud = Altitud + "00"
             End If

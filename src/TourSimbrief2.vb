@@ -31,8 +31,8 @@ Public Class TourSimbrief2
         ComboBox1.DataSource = tablaHangar
         ComboBox1.ValueMember = "icao"
         ComboBox1.DisplayMember = "icao"
-        ' Needs at least one type, or SelectedValue is Nothing.
-        Icao = ComboBox1.SelectedValue.ToString
+        ' With no type listed, SelectedValue is Nothing and so is Icao: no aircraft is found.
+        Icao = ComboBox1.SelectedValue?.ToString
         LoadData()
     End Sub
     Private Sub LoadData()
@@ -63,9 +63,11 @@ Public Class TourSimbrief2
         End If
     End Sub
     Private Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
+        ' With every leg flown the grid is empty and there is nothing to show.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Panel1.Visible = True
 #Region "DISPONIBLIDAD DE AERONAVE"
-        ContarComprados = MYSQL.MysqlLeerInt("SELECT COUNT(*) as contar from flota WHERE icao = '" & Icao & "' and propiedad = " & Variables.UserID & " and reservado = 0")
+        ContarComprados = MYSQL.MysqlLeerInt("SELECT COUNT(*) as contar from flota WHERE icao = '" & Icao & "' and propiedad = " & Variables.UserID & " and reservado = 0 and hangar = 0")
         rutaID = DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells("id").Value.ToString
         Variables.RutaTourID = rutaID
         Label9.Text = Variables.N_vuelo
@@ -126,6 +128,11 @@ Public Class TourSimbrief2
         Icao = ComboBox1.SelectedValue.ToString
     End Sub
 
+    Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
+        ' The owned aircraft the pilot picks replaces the first one.
+        Variables.FlotaID = ComboBox2.SelectedValue.ToString
+    End Sub
+
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim userID As Integer = Variables.UserID
         Dim Matricula As String
@@ -141,6 +148,11 @@ Public Class TourSimbrief2
         Dim dt As New DataTable()
 
         selectmatricula.Fill(dt)
+        ' FlotaID 0 finds no row: no aircraft of this type is available.
+        If dt.Rows.Count = 0 Then
+            MessageBox.Show("No hay aeronave disponible")
+            Exit Sub
+        End If
         'Cogemos la aeronave de la BD
         Ofp_adnic = Icao
         Matricula = dt(0)(0).ToString

@@ -37,6 +37,10 @@ Public Class CarreraTests
                  Assert.True(carrera.Panel2.Visible)
                  carrera.Button3.PerformClick()
                  Dim aeropuerto = DirectCast(Panel(), MiAeropuerto)
+                 aeropuerto.TextBox1.Text = "zzzz"
+                 aeropuerto.Button1.PerformClick()
+                 Assert.Same(aeropuerto, Panel())
+                 Assert.True(aeropuerto.Label4.Visible)
                  aeropuerto.TextBox1.Text = "lemd"
                  aeropuerto.Button1.PerformClick()
                  Assert.Equal({"GRA0101", "GRA0102"}, Vuelos(DirectCast(Panel(), Carrera).DataGridView1))
@@ -47,9 +51,16 @@ Public Class CarreraTests
     <Fact>
     Public Sub CarreraSimbrief_EnviaLaRutaAlPortalYAbreLaReserva()
         Iniciar()
+        Sql("UPDATE flota SET disponible_alquiler = 0 WHERE icao = @p0", "B738")
         EnUi(Sub()
                  MenuVolar().btnCarreraSimbrief.PerformClick()
                  Dim carrera = DirectCast(Panel(), CarreraSimbiref)
+                 carrera.ComboBox1.SelectedValue = "B738"
+                 ClicFila(carrera.DataGridView1, 0)
+                 carrera.Button2.PerformClick()
+                 Assert.Equal({"No hay aeronave disponible"}, Mensajes)
+                 Assert.False(carrera.Timer1.Enabled)
+                 carrera.ComboBox1.SelectedValue = "A320"
                  ClicFila(carrera.DataGridView1, 1)
                  Assert.Equal("GRA0102", carrera.Label9.Text)
                  carrera.Button2.PerformClick()
@@ -70,13 +81,16 @@ Public Class CarreraTests
                  Assert.Equal({"GRT0002", "GRT0003"}, Vuelos(tramos.DataGridView1))
                  ClicFila(tramos.DataGridView1, 0)
                  Assert.Equal("Origen: LEBL", tramos.Label4.Text)
+                 tramos.ComboBox2.SelectedValue = 6
                  tramos.TextBoxRuta.Text = "dct"
+                 tramos.Button2.PerformClick()
+                 Assert.Equal({"Faltan datos que insertar"}, Mensajes)
                  tramos.TextBoxAltitud.Text = "240"
                  tramos.TextBoxCombustible.Text = "5000"
                  tramos.Button2.PerformClick()
                  Assert.IsType(Of Reserva)(Panel())
              End Sub)
-        Assert.Equal("tour|GRT0002|EC-GRA|LEBL|LEPA||1|2", Sql(Reserva, 1))
+        Assert.Equal("tour|GRT0002|EC-GRF|LEBL|LEPA||1|2", Sql(Reserva, 1))
     End Sub
 
     <Fact>
@@ -88,9 +102,24 @@ Public Class CarreraTests
                  Dim tramos = DirectCast(Panel(), TourSimbrief2)
                  Assert.Equal({"GRT0002", "GRT0003"}, Vuelos(tramos.DataGridView1))
                  ClicFila(tramos.DataGridView1, 1)
+                 tramos.ComboBox2.SelectedValue = 6
                  tramos.Button2.PerformClick()
              End Sub)
         EsperarReserva()
-        Assert.Equal("tour|GALROTIA0003|EC-GRA|LEPA|LEMG||1|3", Sql(Reserva, 1))
+        Assert.Equal("tour|GALROTIA0003|EC-GRF|LEPA|LEMG||1|3", Sql(Reserva, 1))
+    End Sub
+
+    <Fact>
+    Public Sub TourTerminado_ElClicEnLaListaVaciaNoHaceNada()
+        Iniciar()
+        Sql("INSERT INTO pireps (userID,fecha,time,n_vuelo,aeronave,origen,destino,toursID,rutaTourID) VALUES (1,'2026-12-01',1796083200,'GRT0002','A320','LEBL','LEPA',1,2),(1,'2026-12-02',1796169600,'GRT0003','A320','LEPA','LEMG',1,3)")
+        EnUi(Sub()
+                 For Each modo In {"btnTour", "btnTourSimbrief"}
+                     AbrirModo(modo)
+                     Assert.Equal(0, Hijo(Of DataGridView)("DataGridView1").Rows.Count)
+                     Raton(Hijo(Of DataGridView)("DataGridView1"), "Click")
+                     Assert.False(Hijo(Of Panel)("Panel1").Visible, modo)
+                 Next
+             End Sub)
     End Sub
 End Class

@@ -57,6 +57,8 @@ Public Class MisDatosTests
                  AbrirMisDatos().Button1.PerformClick()
                  Dim grid = DirectCast(Panel(), MisVuelos).DataGridView1
                  Assert.Equal({"3", "2", "1"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString()))
+                 Raton(grid, "Click")
+                 Assert.IsType(Of MisVuelos)(Panel())
                  ClicFila(grid, 1)
                  Assert.Equal("Fecha: 2026/11/20" & vbCrLf & "Vuelo: GRT0001" & vbCrLf & "Aeronave: A320" & vbCrLf & "Origen: LEMD" & vbCrLf & "Destino: LEBL",
                               DirectCast(Panel(), MisVuelos2).Label1.Text)

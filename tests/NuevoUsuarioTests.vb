@@ -23,6 +23,12 @@ Public Class NuevoUsuarioTests
                  Assert.Same(alta, Panel())
                  alta.txtPass2.Text = "secreto"
                  Assert.False(alta.Label10.Visible)
+                 alta.txtPass1.Text = "secretos"
+                 Assert.True(alta.Label10.Visible)
+                 alta.Button3.PerformClick()
+                 Assert.Same(alta, Panel())
+                 alta.txtPass1.Text = "secreto"
+                 Assert.False(alta.Label10.Visible)
                  alta.Button3.PerformClick()
                  Assert.IsType(Of Inicio)(Panel())
                  Assert.Equal("3", UserID)

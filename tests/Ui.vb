@@ -119,10 +119,23 @@ Public Module Ui
         GetType(Control).GetMethod("On" & evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {argumentos})
     End Sub
 
-    ''' <summary>Clicks row fila of a grid.</summary>
+    ''' <summary>Clicks row fila of a grid: its cell, then the grid.</summary>
     Public Sub ClicFila(grid As DataGridView, fila As Integer)
         grid.CurrentCell = grid.Rows(fila).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, fila)})
         Raton(grid, "Click")
+    End Sub
+
+    ''' <summary>The control called nombre on the panel in front.</summary>
+    Public Function Hijo(Of T As Control)(nombre As String) As T
+        Return DirectCast(Panel().Controls.Find(nombre, True)(0), T)
+    End Function
+
+    ''' <summary>Opens a flight mode from a new Volar menu by its button's name, through a list's first row where it has one.</summary>
+    Public Sub AbrirModo(boton As String)
+        MenuVolar()
+        Hijo(Of Button)(boton).PerformClick()
+        If TypeOf Panel() Is Tour OrElse TypeOf Panel() Is EventoSimbrief Then ClicFila(Hijo(Of DataGridView)("DataGridView1"), 0)
     End Sub
 
     ''' <summary>Runs texto and gives its first row, the values joined by "|"; @p0, @p1... take valores.</summary>

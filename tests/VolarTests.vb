@@ -26,16 +26,19 @@ Public Class VolarTests
                  libre.ComboBox1.SelectedValue = "B738"
                  Assert.Equal("EC-GRC", libre.Label1.Text)
                  libre.TextBoxOrigen.Text = "lemd"
+                 libre.TextBoxDestino.Text = "lebl"
+                 libre.Button1.PerformClick()
+                 Assert.Equal("261 Millas - 0:34 Horas", libre.LabelDistancia.Text)
+                 Assert.Equal("", libre.TextBoxAltitud.Text)
                  libre.TextBoxDestino.Text = "zzzz"
-                 libre.TextBoxAltitud.Text = "350"
                  libre.Button1.PerformClick()
                  Assert.Equal("Error: El aeropuerto no exite", libre.LabelDestino.Text)
                  Assert.True(libre.LabelDestino.Visible)
                  Assert.False(libre.Button2.Visible)
                  Assert.Null(Sql(Reserva, 1))
                  libre.TextBoxDestino.Text = "lebl"
+                 libre.TextBoxAltitud.Text = "350"
                  libre.Button1.PerformClick()
-                 Assert.Equal("261 Millas - 0:34 Horas", libre.LabelDistancia.Text)
                  Assert.Equal("35000", libre.TextBoxAltitud.Text)
                  libre.Button2.PerformClick()
                  Assert.Equal({"Faltan datos que insertar"}, Mensajes)
@@ -61,6 +64,11 @@ Public Class VolarTests
                  libre.TextBoxDestino.Text = "lebl"
                  libre.Button1.PerformClick()
                  Assert.Equal("261 Millas - 0:34 Horas", libre.LabelDistancia.Text)
+                 libre.TextBoxDestino.Text = "zzzz"
+                 libre.Button1.PerformClick()
+                 Assert.False(libre.Button2.Visible)
+                 libre.TextBoxDestino.Text = "lebl"
+                 libre.Button1.PerformClick()
                  libre.Button2.PerformClick()
              End Sub)
         EsperarReserva()
@@ -106,9 +114,63 @@ Public Class VolarTests
                  Assert.False(plan.Button2.Visible)
                  plan.TextBoxOrigen.Text = "lemd"
                  plan.Button1.PerformClick()
+                 Assert.True(plan.Button2.Visible)
+                 plan.TextBoxDestino.Text = "zzzz"
+                 plan.Button1.PerformClick()
+                 Assert.False(plan.Button2.Visible)
+                 plan.TextBoxDestino.Text = "lepa"
+                 plan.Button1.PerformClick()
                  plan.Button2.PerformClick()
              End Sub)
         EsperarReserva()
         Assert.Equal("evento|GALROTIA01E|EC-GRA|LEMD|LEPA|1", Sql(Reserva, 1))
+    End Sub
+
+    <Fact>
+    Public Sub CadaModo_NoOfreceElAvionPropioQueEstaEnElHangar()
+        Iniciar()
+        Sql("UPDATE flota SET hangar = 1 WHERE propiedad = @p0", 1)
+        EnUi(Sub()
+                 For Each modo In {"btnLibre", "btnLibreSimbrief", "btnEvento", "btnEventoSimbrief", "btnCarrera", "btnCarreraSimbrief", "btnTour", "btnTourSimbrief"}
+                     AbrirModo(modo)
+                     Hijo(Of ComboBox)("ComboBox1").SelectedValue = "B738"
+                     Hijo(Of ComboBox)("ComboBox1").SelectedValue = "A320"
+                     If TypeOf Panel() Is Tour2 OrElse TypeOf Panel() Is TourSimbrief2 Then ClicFila(Hijo(Of DataGridView)("DataGridView1"), 0)
+                     Assert.True("2" = FlotaID, modo & " took aircraft " & FlotaID)
+                 Next
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SinAviones_NingunModoOfreceComprobarNiEnvia()
+        Iniciar()
+        Sql("UPDATE flota SET reservado = 1")
+        EnUi(Sub()
+                 For Each modo In {"btnLibre", "btnLibreSimbrief", "btnEvento", "btnEventoSimbrief", "btnTour", "btnTourSimbrief"}
+                     AbrirModo(modo)
+                     If TypeOf Panel() Is Tour2 OrElse TypeOf Panel() Is TourSimbrief2 Then
+                         ClicFila(Hijo(Of DataGridView)("DataGridView1"), 0)
+                         Hijo(Of Button)("Button2").PerformClick()
+                         Assert.Equal({"No hay aeronave disponible"}, Mensajes)
+                         Mensajes.Clear()
+                     Else
+                         Assert.False(Hijo(Of Panel)("Panel1").Visible, modo)
+                     End If
+                 Next
+             End Sub)
+        Assert.Null(Sql(Reserva, 1))
+    End Sub
+
+    <Fact>
+    Public Sub SoloDeAlquiler_ElPanelDeComprobarSeMuestra()
+        Iniciar()
+        Sql("UPDATE flota SET reservado = 1 WHERE propiedad = @p0", 1)
+        EnUi(Sub()
+                 For Each modo In {"btnLibre", "btnLibreSimbrief"}
+                     AbrirModo(modo)
+                     Assert.Equal("EC-GRB", Hijo(Of Label)("Label1").Text)
+                     Assert.True(Hijo(Of Panel)("Panel1").Visible, modo)
+                 Next
+             End Sub)
     End Sub
 End Class
