@@ -77,7 +77,6 @@ Public Class NuevoUsuario
         If pass1 <> pass2 Then
             Label10.Visible = True
             passNueva = Nothing
-            cambiarPass = False
         Else
             Label10.Visible = False
             passNueva = Funciones.GetHash(pass1)
