@@ -265,7 +265,7 @@ Public Class EventoSimbrief2
         ' Any booking row for this user counts as the plan having been filed; the check repeats
         ' every 3 seconds until one appears.
         If LeerEntero("SELECT COUNT(*) from reserva WHERE userID = @userID", New MySqlParameter("@userID", UserID)) > 0 Then
-            FormPrincipal.btnVolsr.Enabled = False
+            FormPrincipal.btnVolar.Enabled = False
             FormPrincipal.btnXSNacars.Enabled = True
             FormPrincipal.btnSimbrief.Enabled = True
             AbrirPanel(Of Reserva)()

@@ -31,7 +31,7 @@ Partial Class FormPrincipal
         btnXSNacars = New Button()
         btnReserva = New Button()
         btnMisDatos = New Button()
-        btnVolsr = New Button()
+        btnVolar = New Button()
         btnInicio = New Button()
         Panel1 = New Panel()
         PictureBox1 = New PictureBox()
@@ -90,7 +90,7 @@ Partial Class FormPrincipal
         PanelMenu.Controls.Add(btnXSNacars)
         PanelMenu.Controls.Add(btnReserva)
         PanelMenu.Controls.Add(btnMisDatos)
-        PanelMenu.Controls.Add(btnVolsr)
+        PanelMenu.Controls.Add(btnVolar)
         PanelMenu.Controls.Add(btnInicio)
         PanelMenu.Controls.Add(Panel1)
         PanelMenu.Location = New Point(0, 40)
@@ -156,19 +156,19 @@ Partial Class FormPrincipal
         btnMisDatos.Text = "Mis datos"
         btnMisDatos.UseVisualStyleBackColor = True
         ' 
-        ' btnVolsr
+        ' btnVolar
         ' 
-        btnVolsr.Cursor = Cursors.Hand
-        btnVolsr.FlatStyle = FlatStyle.Flat
-        btnVolsr.ForeColor = Color.Gainsboro
-        btnVolsr.Image = CType(resources.GetObject("btnVolsr.Image"), Image)
-        btnVolsr.ImageAlign = ContentAlignment.MiddleLeft
-        btnVolsr.Location = New Point(12, 226)
-        btnVolsr.Name = "btnVolsr"
-        btnVolsr.Size = New Size(168, 47)
-        btnVolsr.TabIndex = 2
-        btnVolsr.Text = "Volar"
-        btnVolsr.UseVisualStyleBackColor = True
+        btnVolar.Cursor = Cursors.Hand
+        btnVolar.FlatStyle = FlatStyle.Flat
+        btnVolar.ForeColor = Color.Gainsboro
+        btnVolar.Image = CType(resources.GetObject("btnVolar.Image"), Image)
+        btnVolar.ImageAlign = ContentAlignment.MiddleLeft
+        btnVolar.Location = New Point(12, 226)
+        btnVolar.Name = "btnVolar"
+        btnVolar.Size = New Size(168, 47)
+        btnVolar.TabIndex = 2
+        btnVolar.Text = "Volar"
+        btnVolar.UseVisualStyleBackColor = True
         ' 
         ' btnInicio
         ' 
@@ -256,7 +256,7 @@ Partial Class FormPrincipal
     Friend WithEvents btnInicio As Button
     Friend WithEvents Panel1 As Panel
     Friend WithEvents PictureBox1 As PictureBox
-    Friend WithEvents btnVolsr As Button
+    Friend WithEvents btnVolar As Button
     Friend WithEvents btnMisDatos As Button
     Friend WithEvents btnReserva As Button
     Friend WithEvents btnXSNacars As Button

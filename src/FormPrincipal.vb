@@ -43,7 +43,7 @@ Public Class FormPrincipal
         AbrirPanel(Of Inicio)()
     End Sub
 
-    Private Sub btnVolsr_Click(sender As Object, e As EventArgs) Handles btnVolsr.Click
+    Private Sub btnVolar_Click(sender As Object, e As EventArgs) Handles btnVolar.Click
         AbrirPanel(Of Volar)()
     End Sub
 

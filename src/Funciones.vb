@@ -31,7 +31,7 @@ Public Module Funciones
         Dim reserva = Consultar("SELECT pdf FROM reserva WHERE userID = @id", New MySqlParameter("@id", UserID))
         HayReserva = reserva.Rows.Count > 0
         Pdf = If(HayReserva, reserva(0)(0).ToString, "")
-        FormPrincipal.btnVolsr.Enabled = Not HayReserva
+        FormPrincipal.btnVolar.Enabled = Not HayReserva
         FormPrincipal.btnXSNacars.Enabled = HayReserva
         FormPrincipal.btnSimbrief.Enabled = HayReserva
         FormPrincipal.Button1.Enabled = True

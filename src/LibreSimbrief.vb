@@ -279,7 +279,7 @@ Public Class LibreSimbrief
         ' Any row in reserva for this user counts as the booking, including one that already
         ' existed before the planning page was opened.
         If LeerEntero("SELECT COUNT(*) from reserva WHERE userID = @userID", New MySqlParameter("@userID", UserID)) > 0 Then
-            FormPrincipal.btnVolsr.Enabled = False
+            FormPrincipal.btnVolar.Enabled = False
             FormPrincipal.btnXSNacars.Enabled = True
             FormPrincipal.btnSimbrief.Enabled = True
             AbrirPanel(Of Reserva)()

@@ -44,7 +44,7 @@ Public Class MiAeropuerto
             ' The sign makes the fuel cost a debit: 250 NM × 0.1 = 25, stored as -25.
             Dim totalCombustible As Double = Math.Round(distancia * pagoCombustibleKilo * -1)
             ' MiAeropuerto1 still holds the previous airport here; it takes the new one once the
-            ' entry is stored, so Carrera and CarreraSimbiref open at the new airport.
+            ' entry is stored, so Carrera and CarreraSimbrief open at the new airport.
             Dim concepto = "Traslado de " & MiAeropuerto1 & " a " & icao & " - " & distancia.ToString & " Millas  " & totalCombustible.ToString
             Dim timereport As String = TimeUTC()
             MYSQL.Actualizar("INSERT INTO cuentas (userID,timereport,valor,concepto) VALUES (" & UserID & "," & timereport & "," & totalCombustible & ",'" & MySqlHelper.EscapeString(concepto) & "')")
@@ -66,7 +66,7 @@ Public Class MiAeropuerto
         End If
         If DeCarreraSimbrief = True Then
             DeCarreraSimbrief = False
-            AbrirPanel(Of CarreraSimbiref)()
+            AbrirPanel(Of CarreraSimbrief)()
             Me.Close()
         End If
     End Sub

@@ -22,24 +22,24 @@ Partial Class MisDatos
     'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        btnMisDatos = New Button()
+        btnMiAeropuerto = New Button()
         btnMiCuenta = New Button()
         Button1 = New Button()
         SuspendLayout()
         ' 
-        ' btnMisDatos
+        ' btnMiAeropuerto
         ' 
-        btnMisDatos.Cursor = Cursors.Hand
-        btnMisDatos.FlatStyle = FlatStyle.Flat
-        btnMisDatos.ForeColor = Color.Gainsboro
-        btnMisDatos.Image = My.Resources.Resources.Aeropuerto
-        btnMisDatos.ImageAlign = ContentAlignment.MiddleLeft
-        btnMisDatos.Location = New Point(336, 219)
-        btnMisDatos.Name = "btnMisDatos"
-        btnMisDatos.Size = New Size(168, 47)
-        btnMisDatos.TabIndex = 4
-        btnMisDatos.Text = "Mi Aeropuerto"
-        btnMisDatos.UseVisualStyleBackColor = True
+        btnMiAeropuerto.Cursor = Cursors.Hand
+        btnMiAeropuerto.FlatStyle = FlatStyle.Flat
+        btnMiAeropuerto.ForeColor = Color.Gainsboro
+        btnMiAeropuerto.Image = My.Resources.Resources.Aeropuerto
+        btnMiAeropuerto.ImageAlign = ContentAlignment.MiddleLeft
+        btnMiAeropuerto.Location = New Point(336, 219)
+        btnMiAeropuerto.Name = "btnMiAeropuerto"
+        btnMiAeropuerto.Size = New Size(168, 47)
+        btnMiAeropuerto.TabIndex = 4
+        btnMiAeropuerto.Text = "Mi Aeropuerto"
+        btnMiAeropuerto.UseVisualStyleBackColor = True
         ' 
         ' btnMiCuenta
         ' 
@@ -77,7 +77,7 @@ Partial Class MisDatos
         ClientSize = New Size(872, 588)
         Controls.Add(Button1)
         Controls.Add(btnMiCuenta)
-        Controls.Add(btnMisDatos)
+        Controls.Add(btnMiAeropuerto)
         ForeColor = Color.Gainsboro
         FormBorderStyle = FormBorderStyle.None
         Name = "MisDatos"
@@ -85,7 +85,7 @@ Partial Class MisDatos
         ResumeLayout(False)
     End Sub
 
-    Friend WithEvents btnMisDatos As Button
+    Friend WithEvents btnMiAeropuerto As Button
     Friend WithEvents btnMiCuenta As Button
     Friend WithEvents Button1 As Button
 End Class

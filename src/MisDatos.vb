@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class MisDatos
 
-    Private Sub btnMisDatos_Click(sender As Object, e As EventArgs) Handles btnMisDatos.Click
+    Private Sub btnMiAeropuerto_Click(sender As Object, e As EventArgs) Handles btnMiAeropuerto.Click
         Funciones.AbrirPanel(Of MiAeropuerto)()
     End Sub
 

@@ -230,7 +230,7 @@ Public Class Tour2
         Dim dtReserva As New DataTable
         cnReserva.Fill(dtReserva)
         If Convert.ToInt32(dtReserva(0)(0)) > 0 Then
-            FormPrincipal.btnVolsr.Enabled = False
+            FormPrincipal.btnVolar.Enabled = False
             FormPrincipal.btnXSNacars.Enabled = True
             FormPrincipal.btnSimbrief.Enabled = True
             AbrirPanel(Of Reserva)()

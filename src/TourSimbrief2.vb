@@ -213,7 +213,7 @@ Public Class TourSimbrief2
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' Any booking by this user ends the polling, not only one for this leg.
         If MYSQL.MysqlLeerInt("SELECT COUNT(*) from reserva WHERE userID = " & Variables.UserID & "") > 0 Then
-            FormPrincipal.btnVolsr.Enabled = False
+            FormPrincipal.btnVolar.Enabled = False
             FormPrincipal.btnXSNacars.Enabled = True
             FormPrincipal.btnSimbrief.Enabled = True
             AbrirPanel(Of Reserva)()

@@ -23,7 +23,7 @@ Public Class Volar
     End Sub
 
     Private Sub btnCarreraSimbrief_Click(sender As Object, e As EventArgs) Handles btnCarreraSimbrief.Click
-        Funciones.AbrirPanel(Of CarreraSimbiref)()
+        Funciones.AbrirPanel(Of CarreraSimbrief)()
     End Sub
 
     Private Sub btnTourSimbrief_Click(sender As Object, e As EventArgs) Handles btnTourSimbrief.Click

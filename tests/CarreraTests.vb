@@ -54,7 +54,7 @@ Public Class CarreraTests
         Sql("UPDATE flota SET disponible_alquiler = 0 WHERE icao = @p0", "B738")
         EnUi(Sub()
                  MenuVolar().btnCarreraSimbrief.PerformClick()
-                 Dim carrera = DirectCast(Panel(), CarreraSimbiref)
+                 Dim carrera = DirectCast(Panel(), CarreraSimbrief)
                  carrera.ComboBox1.SelectedValue = "B738"
                  ClicFila(carrera.DataGridView1, 0)
                  carrera.Button2.PerformClick()

@@ -10,7 +10,7 @@ Public Class MisDatosTests
         Iniciar()
         EnUi(Sub()
                  Dim menu = AbrirMisDatos()
-                 menu.btnMisDatos.PerformClick()
+                 menu.btnMiAeropuerto.PerformClick()
                  Assert.IsType(Of MiAeropuerto)(Panel())
                  menu.btnMiCuenta.PerformClick()
                  Assert.IsType(Of MiCuenta)(Panel())
@@ -23,7 +23,7 @@ Public Class MisDatosTests
     Public Sub MiAeropuerto_CambiaDeAeropuertoYCobraElCombustible()
         Iniciar()
         EnUi(Sub()
-                 AbrirMisDatos().btnMisDatos.PerformClick()
+                 AbrirMisDatos().btnMiAeropuerto.PerformClick()
                  Dim panel = DirectCast(Ui.Panel(), MiAeropuerto)
                  panel.TextBox1.Text = "zzzz"
                  panel.Button1.PerformClick()

@@ -16,7 +16,7 @@ Public Class PrincipalTests
         EnUi(Sub()
                  Assert.Equal("LEMD", MiAeropuerto1)
                  Assert.Equal("anagarcia|1500001|600001|2", String.Join("|", SimbriefID, VatsimID, IvaoID, NivelUsuario))
-                 Assert.True(FormPrincipal.btnVolsr.Enabled)
+                 Assert.True(FormPrincipal.btnVolar.Enabled)
                  Assert.False(FormPrincipal.btnXSNacars.Enabled Or FormPrincipal.btnSimbrief.Enabled)
                  Assert.True(FormPrincipal.Button1.Enabled)
              End Sub)
@@ -24,7 +24,7 @@ Public Class PrincipalTests
         EnUi(Sub()
                  Assert.True(HayReserva)
                  Assert.Equal(Plan, Pdf)
-                 Assert.False(FormPrincipal.btnVolsr.Enabled)
+                 Assert.False(FormPrincipal.btnVolar.Enabled)
                  Assert.True(FormPrincipal.btnXSNacars.Enabled And FormPrincipal.btnSimbrief.Enabled)
              End Sub)
     End Sub

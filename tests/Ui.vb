@@ -91,7 +91,7 @@ Public Module Ui
 
     ''' <summary>Opens the Volar menu.</summary>
     Public Function MenuVolar() As Volar
-        FormPrincipal.btnVolsr.PerformClick()
+        FormPrincipal.btnVolar.PerformClick()
         Return DirectCast(Panel(), Volar)
     End Function
 
@@ -99,7 +99,7 @@ Public Module Ui
     Public Sub EsperarReserva()
         Assert.True(Esperar(Function() TypeOf Panel() Is Reserva), "Reserva did not open")
         EnUi(Sub()
-                 Assert.False(FormPrincipal.btnVolsr.Enabled)
+                 Assert.False(FormPrincipal.btnVolar.Enabled)
                  Assert.True(FormPrincipal.btnXSNacars.Enabled And FormPrincipal.btnSimbrief.Enabled)
              End Sub)
     End Sub

@@ -7,7 +7,7 @@ Public Class VolarTests
         Iniciar()
         EnUi(Sub()
                  Dim menu = MenuVolar()
-                 For Each modo In {(menu.btnLibre, GetType(Libre)), (menu.btnCarrera, GetType(Carrera)), (menu.btnCarreraSimbrief, GetType(CarreraSimbiref)),
+                 For Each modo In {(menu.btnLibre, GetType(Libre)), (menu.btnCarrera, GetType(Carrera)), (menu.btnCarreraSimbrief, GetType(CarreraSimbrief)),
                                    (menu.btnTour, GetType(Tour)), (menu.btnTourSimbrief, GetType(TourSimbrief)), (menu.btnEvento, GetType(Evento)),
                                    (menu.btnEventoSimbrief, GetType(EventoSimbrief)), (menu.btnLibreSimbrief, GetType(LibreSimbrief))}
                      modo.Item1.PerformClick()
@@ -47,7 +47,7 @@ Public Class VolarTests
                  libre.Button1.PerformClick()
                  libre.Button2.PerformClick()
                  Assert.IsType(Of Reserva)(Panel())
-                 Assert.False(FormPrincipal.btnVolsr.Enabled)
+                 Assert.False(FormPrincipal.btnVolar.Enabled)
              End Sub)
         Assert.Equal("libre|GALROTIA01L|EC-GRC|LEMD|LEBL||LEPA|DCT BCN|35000|6000|ES|ES",
                      Sql(Reserva.Replace(" FROM", ",alternativo,ruta,altitud,combustible,bandOr,banDes FROM"), 1))

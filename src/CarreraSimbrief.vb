@@ -9,7 +9,7 @@ Imports System.Windows
 ''' from there, picks an owned or rental aircraft, sends the plan to the web page and waits for the
 ''' booking.
 ''' </summary>
-Public Class CarreraSimbiref
+Public Class CarreraSimbrief
     ''' <summary>
     ''' One connection is shared by every query on this form. ContarFilas leaves it open or closed
     ''' as it found it, so it can run between adapter calls.
@@ -30,7 +30,7 @@ Public Class CarreraSimbiref
     Private distancia1 As String
     Private avionDisponible As Boolean
 
-    Private Sub CarreraSimbiref_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub CarreraSimbrief_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Panel2.Visible = False
         Label10.Visible = False
@@ -387,7 +387,7 @@ Public Class CarreraSimbiref
         ' Enviar.
         If ContarFilas("SELECT COUNT(*) from reserva WHERE userID = @userID", "@userID", UserID) > 0 Then
 
-            FormPrincipal.btnVolsr.Enabled = False
+            FormPrincipal.btnVolar.Enabled = False
             FormPrincipal.btnXSNacars.Enabled = True
             FormPrincipal.btnSimbrief.Enabled = True
 

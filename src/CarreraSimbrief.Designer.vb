@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class CarreraSimbiref
+Partial Class CarreraSimbrief
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -233,7 +233,7 @@ Partial Class CarreraSimbiref
         '
         Me.Timer1.Interval = 3000
         '
-        'CarreraSimbiref
+        'CarreraSimbrief
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -246,8 +246,8 @@ Partial Class CarreraSimbiref
         Me.Controls.Add(Me.ComboBox1)
         Me.ForeColor = System.Drawing.Color.Gainsboro
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Name = "CarreraSimbiref"
-        Me.Text = "CarreraSimbiref"
+        Me.Name = "CarreraSimbrief"
+        Me.Text = "CarreraSimbrief"
         Me.Panel2.ResumeLayout(False)
         Me.Panel2.PerformLayout()
         Me.Panel1.ResumeLayout(False)
