@@ -333,7 +333,7 @@ Public Class CarreraSimbrief
             AvionIcao = idSimbrief
         End If
 
-        Dim variable As String = "http://ops.example/SydeRia/Simbrief.php?ops=1" &
+        Dim link As String = "http://ops.example/SydeRia/Simbrief.php?ops=1" &
             "&idioma=es" &
             "&userID=" & UserID &
             "&simbriefID=" & SimbriefID &
@@ -364,7 +364,7 @@ Public Class CarreraSimbrief
             "&sesion=carrera"
 
         Dim objProcess As New Process
-        objProcess.StartInfo.FileName = variable
+        objProcess.StartInfo.FileName = link
         ' On .NET 6 UseShellExecute defaults to False. It must be True for the URL to open in the
         ' default browser rather than be run as a program.
         objProcess.StartInfo.UseShellExecute = True

@@ -11,9 +11,9 @@ Public Class EventoSimbrief2
     Dim connection As New MySqlConnection(cadenaConexion)
 
     Private Sub EventoSimbrief2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim adapder = New MySqlDataAdapter("SELECT icao FROM flota WHERE reservado = 0 and hangar = 0 group by icao order by icao ASC", connection)
+        Dim adaptador = New MySqlDataAdapter("SELECT icao FROM flota WHERE reservado = 0 and hangar = 0 group by icao order by icao ASC", connection)
         Dim tabla As DataTable = New DataTable()
-        adapder.Fill(tabla)
+        adaptador.Fill(tabla)
 
         ComboBox1.DataSource = tabla
         ComboBox1.ValueMember = "icao"
@@ -27,11 +27,11 @@ Public Class EventoSimbrief2
         ContarComprados = LeerEntero("SELECT COUNT(*) as contar from flota WHERE icao = @icao and propiedad = @userID and reservado = 0 and hangar = 0", New MySqlParameter("@icao", Icao), New MySqlParameter("@userID", UserID))
         If ContarComprados > 0 Then
             ComboBox2.Visible = True
-            Dim adapder1 = New MySqlDataAdapter("SELECT id,matricula FROM flota WHERE reservado = 0 and hangar = 0 and propiedad = @userID and icao = @icao order by matricula ASC", connection)
-            adapder1.SelectCommand.Parameters.AddWithValue("@userID", UserID)
-            adapder1.SelectCommand.Parameters.AddWithValue("@icao", Icao)
+            Dim adaptador1 = New MySqlDataAdapter("SELECT id,matricula FROM flota WHERE reservado = 0 and hangar = 0 and propiedad = @userID and icao = @icao order by matricula ASC", connection)
+            adaptador1.SelectCommand.Parameters.AddWithValue("@userID", UserID)
+            adaptador1.SelectCommand.Parameters.AddWithValue("@icao", Icao)
             Dim tabla1 As DataTable = New DataTable()
-            adapder1.Fill(tabla1)
+            adaptador1.Fill(tabla1)
             ComboBox2.DataSource = tabla1
             ComboBox2.DisplayMember = "matricula"
             ComboBox2.ValueMember = "id"
@@ -50,10 +50,10 @@ Public Class EventoSimbrief2
                 ComboBox2.Visible = False
                 ' Picks one rentable aircraft at random, so each change of type may offer a
                 ' different registration, which is shown in Label1.
-                Dim adapder2 = New MySqlDataAdapter("SELECT id,matricula from flota WHERE icao = @icao and hangar = 0 and reservado = 0 and disponible_alquiler = 1 ORDER BY RAND() LIMIT 1", connection)
-                adapder2.SelectCommand.Parameters.AddWithValue("@icao", Icao)
+                Dim adaptador2 = New MySqlDataAdapter("SELECT id,matricula from flota WHERE icao = @icao and hangar = 0 and reservado = 0 and disponible_alquiler = 1 ORDER BY RAND() LIMIT 1", connection)
+                adaptador2.SelectCommand.Parameters.AddWithValue("@icao", Icao)
                 Dim tabla2 As DataTable = New DataTable()
-                adapder2.Fill(tabla2)
+                adaptador2.Fill(tabla2)
                 FlotaID = tabla2(0)(0).ToString
                 Label1.Visible = True
                 Label1.Text = tabla2(0)(1).ToString
@@ -80,11 +80,11 @@ Public Class EventoSimbrief2
         If ContarComprados > 0 Then
             ComboBox2.Visible = True
             Label3.Visible = True
-            Dim adapder1 As New MySqlDataAdapter("SELECT id,matricula FROM flota WHERE reservado = 0 and hangar = 0 and propiedad = @userID and icao = @icao order by matricula ASC", connection)
-            adapder1.SelectCommand.Parameters.AddWithValue("@userID", UserID)
-            adapder1.SelectCommand.Parameters.AddWithValue("@icao", Icao)
+            Dim adaptador1 As New MySqlDataAdapter("SELECT id,matricula FROM flota WHERE reservado = 0 and hangar = 0 and propiedad = @userID and icao = @icao order by matricula ASC", connection)
+            adaptador1.SelectCommand.Parameters.AddWithValue("@userID", UserID)
+            adaptador1.SelectCommand.Parameters.AddWithValue("@icao", Icao)
             Dim tabla1 As New DataTable()
-            adapder1.Fill(tabla1)
+            adaptador1.Fill(tabla1)
             ComboBox2.DataSource = tabla1
             ComboBox2.DisplayMember = "matricula"
             ComboBox2.ValueMember = "id"
@@ -96,10 +96,10 @@ Public Class EventoSimbrief2
 
             If LeerEntero("SELECT COUNT(id) from flota WHERE  icao = @icao and hangar = 0 and reservado = 0 and disponible_alquiler = 1 ORDER BY RAND() LIMIT 1", New MySqlParameter("@icao", Icao)) > 0 Then
                 ComboBox2.Visible = False
-                Dim adapder2 As New MySqlDataAdapter("SELECT id,matricula from flota WHERE icao = @icao and hangar = 0 and reservado = 0 and disponible_alquiler = 1 ORDER BY RAND() LIMIT 1", connection)
-                adapder2.SelectCommand.Parameters.AddWithValue("@icao", Icao)
+                Dim adaptador2 As New MySqlDataAdapter("SELECT id,matricula from flota WHERE icao = @icao and hangar = 0 and reservado = 0 and disponible_alquiler = 1 ORDER BY RAND() LIMIT 1", connection)
+                adaptador2.SelectCommand.Parameters.AddWithValue("@icao", Icao)
                 Dim tabla2 As New DataTable()
-                adapder2.Fill(tabla2)
+                adaptador2.Fill(tabla2)
                 FlotaID = tabla2(0)(0).ToString
                 Label1.Visible = True
                 Label1.Text = tabla2(0)(1).ToString
@@ -129,10 +129,10 @@ Public Class EventoSimbrief2
         Dim LatOrigen, LongOrigen, LatDestino, LongDestino As Double
 
         If ComprobarIcao(origen) = True Then
-            Dim adapder = New MySqlDataAdapter("SELECT municipality,iata_code,latitude_deg,longitude_deg FROM airports WHERE ident = @ident", connection)
-            adapder.SelectCommand.Parameters.AddWithValue("@ident", origen)
+            Dim adaptador = New MySqlDataAdapter("SELECT municipality,iata_code,latitude_deg,longitude_deg FROM airports WHERE ident = @ident", connection)
+            adaptador.SelectCommand.Parameters.AddWithValue("@ident", origen)
             Dim tabla As New DataTable()
-            adapder.Fill(tabla)
+            adaptador.Fill(tabla)
             LabelOrigen.Visible = True
             LabelOrigen.Text = tabla(0)(0).ToString + " / " + tabla(0)(1).ToString
             LatOrigen = tabla(0)(2).ToString
@@ -143,10 +143,10 @@ Public Class EventoSimbrief2
             LabelOrigen.Text = "Error: El aeropuerto no exite"
         End If
         If ComprobarIcao(destino) = True Then
-            Dim adapder = New MySqlDataAdapter("SELECT municipality,iata_code,latitude_deg,longitude_deg FROM airports WHERE ident = @ident", connection)
-            adapder.SelectCommand.Parameters.AddWithValue("@ident", destino)
+            Dim adaptador = New MySqlDataAdapter("SELECT municipality,iata_code,latitude_deg,longitude_deg FROM airports WHERE ident = @ident", connection)
+            adaptador.SelectCommand.Parameters.AddWithValue("@ident", destino)
             Dim tabla As New DataTable()
-            adapder.Fill(tabla)
+            adaptador.Fill(tabla)
             LabelDestino.Visible = True
             LabelDestino.Text = tabla(0)(0).ToString + " / " + tabla(0)(1).ToString
             LatDestino = CDbl(tabla(0)(2)).ToString
@@ -165,16 +165,16 @@ Public Class EventoSimbrief2
 
             ' Cruise speed comes from the aircraft's performance record, reached through the fleet
             ' entry's aviones_op_id.
-            Dim adapder As New MySqlDataAdapter("SELECT aviones_op_id FROM flota WHERE id = @id", connection)
-            adapder.SelectCommand.Parameters.AddWithValue("@id", FlotaID)
+            Dim adaptador As New MySqlDataAdapter("SELECT aviones_op_id FROM flota WHERE id = @id", connection)
+            adaptador.SelectCommand.Parameters.AddWithValue("@id", FlotaID)
             Dim tabla As New DataTable()
-            adapder.Fill(tabla)
+            adaptador.Fill(tabla)
             Dim aviones_op_id As String = tabla(0)(0).ToString
 
-            Dim adapder2 As New MySqlDataAdapter("SELECT tas FROM aviones_op WHERE id = @id", connection)
-            adapder2.SelectCommand.Parameters.AddWithValue("@id", aviones_op_id)
+            Dim adaptador2 As New MySqlDataAdapter("SELECT tas FROM aviones_op WHERE id = @id", connection)
+            adaptador2.SelectCommand.Parameters.AddWithValue("@id", aviones_op_id)
             Dim tabla2 As New DataTable()
-            adapder2.Fill(tabla2)
+            adaptador2.Fill(tabla2)
             Dim tas As String = tabla2(0)(0).ToString
 
             LabelDistancia.Visible = True
@@ -187,24 +187,24 @@ Public Class EventoSimbrief2
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim n_registro As String
+        Dim fltnum As String
         Dim UserID_int As Integer = UserID
         Dim typevuelo As String = "IFR"
         ' Pads the user number to two digits: user 7 gives flight GALROTIA07E and fltnum 07E,
         ' while user 123 gives GALROTIA123E and 123E.
         If UserID_int < 10 Then
             N_vuelo = "GALROTIA" + "0" + UserID + "E"
-            n_registro = "0" + UserID + "E"
+            fltnum = "0" + UserID + "E"
         End If
         If UserID_int >= 10 Then
             N_vuelo = "GALROTIA" + UserID + "E"
-            n_registro = UserID + "E"
+            fltnum = UserID + "E"
         End If
 
-        Dim adapder = New MySqlDataAdapter("SELECT matricula,selcal,fin,id_simbrief,aviones_cat_id,aviones_op_id FROM flota WHERE id = @id", connection)
-        adapder.SelectCommand.Parameters.AddWithValue("@id", FlotaID)
+        Dim adaptador = New MySqlDataAdapter("SELECT matricula,selcal,fin,id_simbrief,aviones_cat_id,aviones_op_id FROM flota WHERE id = @id", connection)
+        adaptador.SelectCommand.Parameters.AddWithValue("@id", FlotaID)
         Dim tabla As New DataTable()
-        adapder.Fill(tabla)
+        adaptador.Fill(tabla)
 
         Dim aircraft As String = Icao
         Dim registro As String = tabla(0)(0).ToString
@@ -245,18 +245,18 @@ Public Class EventoSimbrief2
                     "&contpct=" + contpct + "&resvrule=" + resvrule + "&navlog=" + navlog +
                     "&etops=" + etops + "&stepclimbs=" + step_climbs + "&tlr=" + tlr +
                     "&notams=" + notams_id + "&firnot=" + firnot + "&maps=" + maps +
-                    "&airline=" + airline + "&fltnum=" + n_registro + "&civalue=" + civalue +
+                    "&airline=" + airline + "&fltnum=" + fltnum + "&civalue=" + civalue +
                     "&date=" + fecha1 + "&deph=" + hora + "&depm=" + minutos + "&reg=" + registro +
                     "&sesion=evento" +
                     "&eventosID=" + EventosID
 
         'abre el web browser con el link creado
-        Dim link1 As New Process()
-        link1.StartInfo.FileName = link
+        Dim objProcess As New Process()
+        objProcess.StartInfo.FileName = link
         ' .NET 6 defaults UseShellExecute to False, which would try to run the URL as an
         ' executable; True hands it to the shell so it opens in the default browser.
-        link1.StartInfo.UseShellExecute = True
-        link1.Start()
+        objProcess.StartInfo.UseShellExecute = True
+        objProcess.Start()
         ' Polling starts only after the browser has been launched.
         Timer1.Enabled = True
     End Sub

@@ -225,7 +225,7 @@ Public Class Libre
             TextBoxOrigen.Text = Origen
             TextBoxDestino.Text = Destino
 
-            Dim Tor As String
+            Dim AvionesOpID As String
 
 
             ' Cruise speed comes through two lookups: the flota row gives aviones_op_id, and that
@@ -235,9 +235,9 @@ Public Class Libre
 
             da23.Fill(dt23)
 
-            Tor = dt23(0)(0).ToString
+            AvionesOpID = dt23(0)(0).ToString
 
-            Dim da24 As New MySqlDataAdapter("SELECT tas FROM aviones_op WHERE id = " & Tor, connection)
+            Dim da24 As New MySqlDataAdapter("SELECT tas FROM aviones_op WHERE id = " & AvionesOpID, connection)
             Dim dt24 As New DataTable
 
             da24.Fill(dt24)

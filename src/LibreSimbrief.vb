@@ -258,17 +258,17 @@ Public Class LibreSimbrief
         Dim deph As String = tiempoHastaSalida.ToString("HH")
         Dim depm As String = tiempoHastaSalida.ToString("mm")
         Dim [type] As String = matricula
-        Dim SimbriefCodigoFinalFase2 As String = aeronave
+        Dim AvionIcao As String = aeronave
 
         ' A non-empty flota.id_simbrief replaces the ICAO type in the type parameter.
-        If idSimbrief <> "" Then SimbriefCodigoFinalFase2 = idSimbrief
-        Dim parametros As String = "http://vuelos-ops.example/SydeRia/Simbrief.php?ops=1&idioma=es&userID=" & UserID & "&simbriefID=" & SimbriefID & "&vatsimID='" & VatsimID & "'&ivaoID=" & IvaoID & "&nivelUsuario=" & NivelUsuario & "&type=" & SimbriefCodigoFinalFase2 & "&orig=" & OrigenVuelo & "&dest=" & DestinoVuelo & "&units=" & Units & "&contpct=" & Contpct & "&resvrule=" & Resvrule & "&navlog=" & Navlog & "&etops=" & Etops & "&stepclimbs=" & StepClimbs & "&tlr=" & tlr & "&notams=" & Notams & "&firnot=" & firnot & "&maps=" & Maps & "&airline=" & Airline & "&fltnum=" & fltnum & "&civalue=" & civalue & "&date=" & DateFormat & "&deph=" & deph & "&depm=" & depm & "&reg=" & matricula & "&sesion=libre"
-        Dim Command As New Process
-        Command.StartInfo.FileName = parametros
+        If idSimbrief <> "" Then AvionIcao = idSimbrief
+        Dim link As String = "http://vuelos-ops.example/SydeRia/Simbrief.php?ops=1&idioma=es&userID=" & UserID & "&simbriefID=" & SimbriefID & "&vatsimID='" & VatsimID & "'&ivaoID=" & IvaoID & "&nivelUsuario=" & NivelUsuario & "&type=" & AvionIcao & "&orig=" & OrigenVuelo & "&dest=" & DestinoVuelo & "&units=" & Units & "&contpct=" & Contpct & "&resvrule=" & Resvrule & "&navlog=" & Navlog & "&etops=" & Etops & "&stepclimbs=" & StepClimbs & "&tlr=" & tlr & "&notams=" & Notams & "&firnot=" & firnot & "&maps=" & Maps & "&airline=" & Airline & "&fltnum=" & fltnum & "&civalue=" & civalue & "&date=" & DateFormat & "&deph=" & deph & "&depm=" & depm & "&reg=" & matricula & "&sesion=libre"
+        Dim objProcess As New Process
+        objProcess.StartInfo.FileName = link
         ' UseShellExecute must be True on .NET 6 to open a URL in the default browser. With False,
         ' Start tries to run the URL as an executable and fails.
-        Command.StartInfo.UseShellExecute = True
-        Command.Start()
+        objProcess.StartInfo.UseShellExecute = True
+        objProcess.Start()
 
         ' Starts polling every 3000 ms, the interval set in the designer, until a booking appears.
         Timer1.Enabled = True

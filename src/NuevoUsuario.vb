@@ -2,15 +2,15 @@ Imports MySqlConnector
 
 Public Class NuevoUsuario
     Dim connection As New MySqlConnection(Variables.cadenaConexion)
-    Dim simbriID As String
+    Dim idSimbrief As String
     Dim email As String
-    Dim usernam As String
-    Dim forename As String
+    Dim nombre As String
+    Dim apellidos As String
     Dim countryID As String
     Dim CountryIDint As Integer
     Dim ISO As String
-    Dim idiva As String
-    Dim idvat As String
+    Dim idIvao As String
+    Dim idVatsim As String
     Dim avatar As String
     Dim emailNuevo As String
     Dim bandera As String
@@ -86,12 +86,12 @@ Public Class NuevoUsuario
 
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        simbriID = txtSimbrief.Text
+        idSimbrief = txtSimbrief.Text
         email = txtEmail.Text
-        usernam = txtNombre.Text
-        forename = txtApellidos.Text
-        idiva = txtIvao.Text
-        idvat = txtVatsim.Text
+        nombre = txtNombre.Text
+        apellidos = txtApellidos.Text
+        idIvao = txtIvao.Text
+        idVatsim = txtVatsim.Text
         ' pass1 now holds the hash, and is Nothing unless the two boxes match.
         pass1 = passNueva
         If pass1 Is Nothing Then
@@ -102,8 +102,8 @@ Public Class NuevoUsuario
         ' The new pilot is stored, and this run goes on as that pilot.
         UserID = MysqlLeerInt("INSERT INTO user (nombre,apellidos,email,simbriefID,vatsimID,ivaoID,country_id,iso,password) " &
                               "VALUES (@nombre,@apellidos,@email,@simbriefID,@vatsimID,@ivaoID,@country_id,@iso,@password); SELECT LAST_INSERT_ID()",
-                              New MySqlParameter("@nombre", usernam), New MySqlParameter("@apellidos", forename), New MySqlParameter("@email", email),
-                              New MySqlParameter("@simbriefID", simbriID), New MySqlParameter("@vatsimID", idvat), New MySqlParameter("@ivaoID", idiva),
+                              New MySqlParameter("@nombre", nombre), New MySqlParameter("@apellidos", apellidos), New MySqlParameter("@email", email),
+                              New MySqlParameter("@simbriefID", idSimbrief), New MySqlParameter("@vatsimID", idVatsim), New MySqlParameter("@ivaoID", idIvao),
                               New MySqlParameter("@country_id", countryID), New MySqlParameter("@iso", ISO), New MySqlParameter("@password", pass1)).ToString
         FunInicio()
         AbrirPanel(Of Inicio)()

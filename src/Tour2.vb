@@ -44,15 +44,15 @@ Public Class Tour2
     Private Sub LoadData()
         ' These are legs of this tour with no pirep from this pilot. Ordering by id puts the next
         ' pending leg first.
-        Dim ctrl As New MySqlDataAdapter("SELECT id,n_vuelo,origen,destino from rutas_tours WHERE toursID = @tourID and id NOT IN(SELECT rutaTourID from pireps WHERE toursID != 0 and userID = @userID) order by id ASC", connection)
-        ctrl.SelectCommand.Parameters.AddWithValue("@tourID", TourID)
-        ctrl.SelectCommand.Parameters.AddWithValue("@userID", UserID)
-        Dim dtr As New DataTable
+        Dim cnRutas As New MySqlDataAdapter("SELECT id,n_vuelo,origen,destino from rutas_tours WHERE toursID = @tourID and id NOT IN(SELECT rutaTourID from pireps WHERE toursID != 0 and userID = @userID) order by id ASC", connection)
+        cnRutas.SelectCommand.Parameters.AddWithValue("@tourID", TourID)
+        cnRutas.SelectCommand.Parameters.AddWithValue("@userID", UserID)
+        Dim dtRutas As New DataTable
         DataGridView1.Visible = True
-        dtr.Rows.Clear()
-        ctrl.Fill(dtr)
-        If dtr.Rows.Count > 0 Then
-            DataGridView1.DataSource = dtr
+        dtRutas.Rows.Clear()
+        cnRutas.Fill(dtRutas)
+        If dtRutas.Rows.Count > 0 Then
+            DataGridView1.DataSource = dtRutas
             DataGridView1.ColumnHeadersVisible = False
             DataGridView1.RowHeadersVisible = False
             DataGridView1.AllowUserToAddRows = False
@@ -60,7 +60,7 @@ Public Class Tour2
             DataGridView1.ReadOnly = True
             rutaID = DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells("id").Value.ToString
             ' The flight number shown comes from the first pending leg.
-            N_vuelo = dtr(0)(1)
+            N_vuelo = dtRutas(0)(1)
             connection.Close()
         End If
     End Sub
@@ -107,13 +107,13 @@ Public Class Tour2
             If Convert.ToInt32(dtAlquiler(0)(0)) > 0 Then
                 ComboBox2.Visible = False
                 ' A random rental among the free, rentable aircraft of this type.
-                Dim dbA3 As New MySqlDataAdapter("SELECT id,matricula from flota WHERE icao = @icao and hangar = 0 and reservado = 0 and disponible_alquiler = 1 ORDER BY RAND() LIMIT 1", connection)
-                dbA3.SelectCommand.Parameters.AddWithValue("@icao", Icao)
-                Dim dtb3 As New DataTable
-                dbA3.Fill(dtb3)
-                FlotaID = dtb3(0)(0).ToString
+                Dim cnAvionAlquiler As New MySqlDataAdapter("SELECT id,matricula from flota WHERE icao = @icao and hangar = 0 and reservado = 0 and disponible_alquiler = 1 ORDER BY RAND() LIMIT 1", connection)
+                cnAvionAlquiler.SelectCommand.Parameters.AddWithValue("@icao", Icao)
+                Dim dtAvionAlquiler As New DataTable
+                cnAvionAlquiler.Fill(dtAvionAlquiler)
+                FlotaID = dtAvionAlquiler(0)(0).ToString
                 Label10.Visible = True
-                Label10.Text = dtb3(0)(1).ToString
+                Label10.Text = dtAvionAlquiler(0)(1).ToString
             Else
                 ' FlotaID 0 marks that no aircraft is available.
                 FlotaID = 0
@@ -121,18 +121,18 @@ Public Class Tour2
             End If
         End If
 
-        Dim shBox01 As New MySqlDataAdapter("SELECT id,n_vuelo,origen,destino,alternativo,distancia from rutas_tours WHERE id = @rutaID", connection)
-        shBox01.SelectCommand.Parameters.AddWithValue("@rutaID", rutaID)
-        Dim shBox02 As New DataTable
-        shBox01.Fill(shBox02)
+        Dim cnRuta As New MySqlDataAdapter("SELECT id,n_vuelo,origen,destino,alternativo,distancia from rutas_tours WHERE id = @rutaID", connection)
+        cnRuta.SelectCommand.Parameters.AddWithValue("@rutaID", rutaID)
+        Dim dtRuta As New DataTable
+        cnRuta.Fill(dtRuta)
 
         ' These shared values are set before a reservation is made from them.
-        RutaTourID = shBox02(0)(0)
-        N_vuelo = shBox02(0)(1)
-        Origen = shBox02(0)(2)
-        Destino = shBox02(0)(3)
-        Alternativo = shBox02(0)(4)
-        distancia1 = shBox02(0)(5)
+        RutaTourID = dtRuta(0)(0)
+        N_vuelo = dtRuta(0)(1)
+        Origen = dtRuta(0)(2)
+        Destino = dtRuta(0)(3)
+        Alternativo = dtRuta(0)(4)
+        distancia1 = dtRuta(0)(5)
 
         Label9.Text = N_vuelo
         Label4.Text = "Origen: " & Origen
@@ -140,19 +140,19 @@ Public Class Tour2
         Label3.Text = "Alternativo: " & Alternativo
 
         ' The origin and destination idents must exist in airports, or the read below throws.
-        Dim shBox03 As New MySqlDataAdapter("SELECT iso_country FROM airports WHERE ident = @ident", connection)
-        shBox03.SelectCommand.Parameters.AddWithValue("@ident", Origen)
-        Dim shBox04 As New DataTable
-        shBox03.Fill(shBox04)
+        Dim cnBandOr As New MySqlDataAdapter("SELECT iso_country FROM airports WHERE ident = @ident", connection)
+        cnBandOr.SelectCommand.Parameters.AddWithValue("@ident", Origen)
+        Dim dtBandOr As New DataTable
+        cnBandOr.Fill(dtBandOr)
 
-        BandOr = shBox04(0)(0).ToString
+        BandOr = dtBandOr(0)(0).ToString
 
-        Dim shBox05 As New MySqlDataAdapter("SELECT iso_country FROM airports WHERE ident = @ident", connection)
-        shBox05.SelectCommand.Parameters.AddWithValue("@ident", Destino)
-        Dim shBox06 As New DataTable
-        shBox05.Fill(shBox06)
+        Dim cnBanDes As New MySqlDataAdapter("SELECT iso_country FROM airports WHERE ident = @ident", connection)
+        cnBanDes.SelectCommand.Parameters.AddWithValue("@ident", Destino)
+        Dim dtBanDes As New DataTable
+        cnBanDes.Fill(dtBanDes)
 
-        BanDes = shBox06(0)(0).ToString
+        BanDes = dtBanDes(0)(0).ToString
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged

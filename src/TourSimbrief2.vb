@@ -24,11 +24,11 @@ Public Class TourSimbrief2
         ' The tour must exist, or indexing the empty table throws.
         aviones_cat_id = dt(0)(0).ToString
         ' Offers each type once if its category is at or above the tour's category.
-        Dim FlotaHangar As New MySqlDataAdapter("SELECT icao FROM flota WHERE reservado = 0 and hangar = 0 and aviones_cat_id >= @catID group by icao order by icao ASC", connection)
-        FlotaHangar.SelectCommand.Parameters.AddWithValue("@catID", aviones_cat_id)
-        Dim tablaHangar As New DataTable()
-        FlotaHangar.Fill(tablaHangar)
-        ComboBox1.DataSource = tablaHangar
+        Dim FlotaCategoria As New MySqlDataAdapter("SELECT icao FROM flota WHERE reservado = 0 and hangar = 0 and aviones_cat_id >= @catID group by icao order by icao ASC", connection)
+        FlotaCategoria.SelectCommand.Parameters.AddWithValue("@catID", aviones_cat_id)
+        Dim tablaFlotaCategoria As New DataTable()
+        FlotaCategoria.Fill(tablaFlotaCategoria)
+        ComboBox1.DataSource = tablaFlotaCategoria
         ComboBox1.ValueMember = "icao"
         ComboBox1.DisplayMember = "icao"
         ' With no type listed, SelectedValue is Nothing and so is Icao: no aircraft is found.
@@ -200,12 +200,12 @@ Public Class TourSimbrief2
 
 
         Dim link = "http://flightops.example/SydeRia/Simbrief.php?ops=1&idioma=es&userID=" & Variables.UserID & "&simbriefID=" & Variables.SimbriefID & "&vatsimID='" & Variables.VatsimID & "'&ivaoID=" & Variables.IvaoID & "&nivelUsuario=" & Variables.NivelUsuario & "&toursID=" & Variables.TourID & "&rutaTourID=" & Variables.RutaTourID & "&type=" & ofp & "&orig=" & orig & "&dest=" & dest & "&units=" & units & "&contpct=" & contpct & "&resvrule=" & resvrule & "&navlog=" & navlog & "&etops=" & etops & "&stepclimbs=" & stepclimbs & "&tlr=" & tlr & "&notams=" & notams & "&firnot=" & firnot & "&maps=" & maps & "&airline=" & airline & "&fltnum=" & fltnum & "&civalue=" & civalue & "&date=" & date2 & "&deph=" & depH & "&depm=" & depM & "&reg=" & reg & "&sesion=tour"
-        Dim Objeto As New Process
-        Objeto.StartInfo.FileName = link
+        Dim objProcess As New Process
+        objProcess.StartInfo.FileName = link
         ' On .NET 6 Process.Start with UseShellExecute False cannot open a URL, so it must be True
         ' to hand the link to the default browser.
-        Objeto.StartInfo.UseShellExecute = True
-        Objeto.Start()
+        objProcess.StartInfo.UseShellExecute = True
+        objProcess.Start()
         ' Polls every 3000 ms until the booking exists, then Timer1_Tick stops itself.
         Timer1.Enabled = True
     End Sub
