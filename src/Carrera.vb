@@ -322,7 +322,7 @@ Public Class Carrera
                 If altitudInt < 1000 Then
                     Altitud = Altitud & "00"
                 End If
-                Carrera1 = "1"
+                Carrera1 = True
                 InsertarReserva("carrera")
                 FunInicio()
                 AbrirPanel(Of Reserva)()

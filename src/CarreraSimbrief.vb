@@ -273,16 +273,12 @@ Public Class CarreraSimbrief
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
-        Dim idUsuario As Integer = Variables.UserID
         Dim tipoPlan As String = "IFR"
         Dim matricula As String
         Dim selcal As String
         Dim fin As String
-        Dim simbriefType As String
         Dim idSimbrief As String
-        Dim tipoSimbriefID As String
-        Dim tipoSimbrief1 As String
-        Dim tipo As Integer
+        Dim avionesCatID As String
 
         Dim dataadapter5 As New MySqlDataAdapter("SELECT matricula,selcal,fin,id_simbrief,aviones_cat_id,aviones_op_id FROM flota WHERE id = @id", connection)
         dataadapter5.SelectCommand.Parameters.AddWithValue("@id", FlotaID)
@@ -294,15 +290,12 @@ Public Class CarreraSimbrief
             Exit Sub
         End If
 
-        tipoSimbrief1 = Icao
         matricula = table5(0)(0).ToString
         selcal = table5(0)(1).ToString
         fin = table5(0)(2).ToString
         idSimbrief = table5(0)(3).ToString
-        tipoSimbriefID = table5(0)(4).ToString
+        avionesCatID = table5(0)(4).ToString
 
-        Dim origenSimbrief As String = origen
-        Dim destinoSimbrief As String = destino
         Dim unitsSimbrief As String = "KGS"
         Dim contpctSimbrief As String = "AUTO"
         Dim resvruleSimbrief As String = "45"
@@ -326,7 +319,7 @@ Public Class CarreraSimbrief
         Dim dateSimbrief As String = Fecha.ToString("ddMMyy")
         Dim deph As String = Fecha.ToString("HH")
         Dim depm As String = Fecha.ToString("mm")
-        Dim AvionIcao As String = tipoSimbrief1
+        Dim AvionIcao As String = Icao
 
         ' A per-aircraft planner type id, when set, replaces the ICAO type code.
         If idSimbrief <> "" Then
@@ -342,8 +335,8 @@ Public Class CarreraSimbrief
             "&nivelUsuario=" & NivelUsuario &
             "&rutas_carreraID=" & Variables.Rutas_carreraID &
             "&type=" & AvionIcao &
-            "&orig=" & origenSimbrief &
-            "&dest=" & destinoSimbrief &
+            "&orig=" & origen &
+            "&dest=" & destino &
             "&units=" & unitsSimbrief &
             "&contpct=" & contpctSimbrief &
             "&resvrule=" & resvruleSimbrief &

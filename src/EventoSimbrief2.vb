@@ -135,8 +135,8 @@ Public Class EventoSimbrief2
             adaptador.Fill(tabla)
             LabelOrigen.Visible = True
             LabelOrigen.Text = tabla(0)(0).ToString + " / " + tabla(0)(1).ToString
-            LatOrigen = tabla(0)(2).ToString
-            LongOrigen = tabla(0)(3).ToString
+            LatOrigen = tabla(0)(2)
+            LongOrigen = tabla(0)(3)
             AeropuertoOrigen = True
         Else
             LabelOrigen.Visible = True
@@ -149,8 +149,8 @@ Public Class EventoSimbrief2
             adaptador.Fill(tabla)
             LabelDestino.Visible = True
             LabelDestino.Text = tabla(0)(0).ToString + " / " + tabla(0)(1).ToString
-            LatDestino = CDbl(tabla(0)(2)).ToString
-            LongDestino = CDbl(tabla(0)(3)).ToString
+            LatDestino = tabla(0)(2)
+            LongDestino = tabla(0)(3)
             AeropuertoDestino = True
         Else
             LabelDestino.Visible = True
@@ -206,15 +206,12 @@ Public Class EventoSimbrief2
         Dim tabla As New DataTable()
         adaptador.Fill(tabla)
 
-        Dim aircraft As String = Icao
         Dim registro As String = tabla(0)(0).ToString
         Dim selcal As String = tabla(0)(1).ToString
         Dim fin As String = tabla(0)(2).ToString
         Dim simbrief As String = tabla(0)(3).ToString
         Dim categoria As String = tabla(0)(4).ToString
 
-        Dim orig As String = origen
-        Dim desti As String = destino
         Dim units = "KGS"
         Dim contpct = "AUTO"
         Dim resvrule As String = "45"
@@ -236,12 +233,11 @@ Public Class EventoSimbrief2
         Dim fecha1 As String = fecha.ToString("ddMMyy")
         Dim hora As String = fecha.ToString("HH")
         Dim minutos As String = fecha.ToString("mm")
-        Dim rego As String = registro
-        Dim accode As String = aircraft
+        Dim accode As String = Icao
         ' A stored planning aircraft id replaces the type code when present.
         If simbrief <> "" Then accode = simbrief
         Dim link As String = "http://aerolinea.example/SydeRia/Simbrief.php?ops=1&idioma=es&userID=" + UserID + "&simbriefID=" + SimbriefID + "&vatsimID='" + VatsimID + "'&ivaoID=" + IvaoID + "&nivelUsuario=" + NivelUsuario +
-                    "&type=" + accode + "&orig=" + orig + "&dest=" + desti + "&units=" + units +
+                    "&type=" + accode + "&orig=" + origen + "&dest=" + destino + "&units=" + units +
                     "&contpct=" + contpct + "&resvrule=" + resvrule + "&navlog=" + navlog +
                     "&etops=" + etops + "&stepclimbs=" + step_climbs + "&tlr=" + tlr +
                     "&notams=" + notams_id + "&firnot=" + firnot + "&maps=" + maps +

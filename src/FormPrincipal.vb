@@ -74,9 +74,8 @@ Public Class FormPrincipal
     End Sub
 
     Private Sub btnSimbrief_Click(sender As Object, e As EventArgs) Handles btnSimbrief.Click
-        Dim key As String = Pdf
         Dim p As New Process()
-        p.StartInfo.FileName = key
+        p.StartInfo.FileName = Pdf
         ' .NET 6 defaults this to False; True lets the document open in its associated
         ' application.
         p.StartInfo.UseShellExecute = True

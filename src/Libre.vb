@@ -182,8 +182,8 @@ Public Class Libre
 
             LabelOrigen.Visible = True
             LabelOrigen.Text = dt(0)(0).ToString & " / " & dt(0)(1).ToString
-            A_origen_lat = dt(0)(2).ToString
-            A_origen_long = dt(0)(3).ToString
+            A_origen_lat = dt(0)(2)
+            A_origen_long = dt(0)(3)
             BandOr = dt(0)(4).ToString
             comprobado_origen = True
         Else
@@ -204,8 +204,8 @@ Public Class Libre
 
             LabelDestino.Visible = True
             LabelDestino.Text = dt2(0)(0).ToString & " / " & dt2(0)(1).ToString
-            A_destino_lat = CDbl(dt2(0)(2)).ToString
-            A_destino_long = CDbl(dt2(0)(3)).ToString
+            A_destino_lat = dt2(0)(2)
+            A_destino_long = dt2(0)(3)
             BanDes = dt2(0)(4).ToString
             comprobado_destino = True
         Else
@@ -312,7 +312,7 @@ Public Class Libre
 
             CI = "45"
 
-            Libre1 = "1"
+            Libre1 = True
 
             ' The booking is inserted before the Reserva panel opens, and this form closes last.
             ' Any exception in these steps ends in the same message.

@@ -133,8 +133,8 @@ Public Class LibreSimbrief
             adp.Fill(dts)
             LabelOrigen.Visible = True
             LabelOrigen.Text = dts(0)(0).ToString & " / " & dts(0)(1).ToString
-            Latitud1 = dts(0)(2).ToString
-            Longitud1 = dts(0)(3).ToString
+            Latitud1 = dts(0)(2)
+            Longitud1 = dts(0)(3)
             Correcto1 = True
         Else
             LabelOrigen.Visible = True
@@ -148,8 +148,8 @@ Public Class LibreSimbrief
             adp.Fill(dts)
             LabelDestino.Visible = True
             LabelDestino.Text = dts(0)(0).ToString & " / " & dts(0)(1).ToString
-            Latitud2 = CType(dts(0)(2), Double).ToString
-            Longitud2 = CType(dts(0)(3), Double).ToString
+            Latitud2 = dts(0)(2)
+            Longitud2 = dts(0)(3)
             Correcto2 = True
         Else
             LabelDestino.Visible = True
@@ -215,22 +215,18 @@ Public Class LibreSimbrief
         Dim adp As New MySqlDataAdapter("SELECT matricula,selcal,fin,id_simbrief,aviones_cat_id,aviones_op_id FROM flota WHERE id = @id", connection)
         adp.SelectCommand.Parameters.AddWithValue("@id", FlotaID)
         Dim dts As New DataTable
-        Dim aeronave As String
         Dim matricula As String
         Dim selcal As String
-        Dim inicioSimbrief As String
+        Dim fin As String
         Dim idSimbrief As String
         Dim CatID As String
         adp.Fill(dts)
-        aeronave = Icao
         matricula = dts(0)(0).ToString
         selcal = dts(0)(1).ToString
-        inicioSimbrief = dts(0)(2).ToString
+        fin = dts(0)(2).ToString
         idSimbrief = dts(0)(3).ToString
         CatID = dts(0)(4).ToString
 
-        Dim OrigenVuelo As String = origen
-        Dim DestinoVuelo As String = destino
         Dim Units As String = "KGS"
         Dim Contpct As String = "AUTO"
         Dim Resvrule As String = "45"
@@ -254,15 +250,14 @@ Public Class LibreSimbrief
         Dim Fecha As String = tiempoHastaSalida.ToString("yyyy-MM-dd HH:mm:ss")
 
         ' Estrai le componenti come richiesto
-        Dim DateFormat As String = tiempoHastaSalida.ToString("ddMMyy")
+        Dim FechaSalida As String = tiempoHastaSalida.ToString("ddMMyy")
         Dim deph As String = tiempoHastaSalida.ToString("HH")
         Dim depm As String = tiempoHastaSalida.ToString("mm")
-        Dim [type] As String = matricula
-        Dim AvionIcao As String = aeronave
+        Dim AvionIcao As String = Icao
 
         ' A non-empty flota.id_simbrief replaces the ICAO type in the type parameter.
         If idSimbrief <> "" Then AvionIcao = idSimbrief
-        Dim link As String = "http://vuelos-ops.example/SydeRia/Simbrief.php?ops=1&idioma=es&userID=" & UserID & "&simbriefID=" & SimbriefID & "&vatsimID='" & VatsimID & "'&ivaoID=" & IvaoID & "&nivelUsuario=" & NivelUsuario & "&type=" & AvionIcao & "&orig=" & OrigenVuelo & "&dest=" & DestinoVuelo & "&units=" & Units & "&contpct=" & Contpct & "&resvrule=" & Resvrule & "&navlog=" & Navlog & "&etops=" & Etops & "&stepclimbs=" & StepClimbs & "&tlr=" & tlr & "&notams=" & Notams & "&firnot=" & firnot & "&maps=" & Maps & "&airline=" & Airline & "&fltnum=" & fltnum & "&civalue=" & civalue & "&date=" & DateFormat & "&deph=" & deph & "&depm=" & depm & "&reg=" & matricula & "&sesion=libre"
+        Dim link As String = "http://vuelos-ops.example/SydeRia/Simbrief.php?ops=1&idioma=es&userID=" & UserID & "&simbriefID=" & SimbriefID & "&vatsimID='" & VatsimID & "'&ivaoID=" & IvaoID & "&nivelUsuario=" & NivelUsuario & "&type=" & AvionIcao & "&orig=" & origen & "&dest=" & destino & "&units=" & Units & "&contpct=" & Contpct & "&resvrule=" & Resvrule & "&navlog=" & Navlog & "&etops=" & Etops & "&stepclimbs=" & StepClimbs & "&tlr=" & tlr & "&notams=" & Notams & "&firnot=" & firnot & "&maps=" & Maps & "&airline=" & Airline & "&fltnum=" & fltnum & "&civalue=" & civalue & "&date=" & FechaSalida & "&deph=" & deph & "&depm=" & depm & "&reg=" & matricula & "&sesion=libre"
         Dim objProcess As New Process
         objProcess.StartInfo.FileName = link
         ' UseShellExecute must be True on .NET 6 to open a URL in the default browser. With False,

@@ -37,7 +37,7 @@ Public Class NuevoUsuario
         countryID = ComboBox1.SelectedValue.ToString
 
         Dim sqladp3 As New MySqlDataAdapter("SELECT iso2 FROM country_t WHERE country_id = @countryID", connection)
-        sqladp3.SelectCommand.Parameters.AddWithValue("@countryID", countryID.ToString())
+        sqladp3.SelectCommand.Parameters.AddWithValue("@countryID", countryID)
         Dim dtTabla3 As New DataTable()
         sqladp3.Fill(dtTabla3)
         ISO = dtTabla3(0)(0).ToString
@@ -51,7 +51,7 @@ Public Class NuevoUsuario
         ' Lookup errors are swallowed, so ISO and the flag keep their previous values.
         Try
             Dim sqladp3 As New MySqlDataAdapter("SELECT iso2 FROM country_t WHERE country_id = @countryID", connection)
-            sqladp3.SelectCommand.Parameters.AddWithValue("@countryID", countryID.ToString())
+            sqladp3.SelectCommand.Parameters.AddWithValue("@countryID", countryID)
             Dim dtTabla3 As New DataTable()
             sqladp3.Fill(dtTabla3)
             ISO = dtTabla3(0)(0).ToString
@@ -92,9 +92,8 @@ Public Class NuevoUsuario
         apellidos = txtApellidos.Text
         idIvao = txtIvao.Text
         idVatsim = txtVatsim.Text
-        ' pass1 now holds the hash, and is Nothing unless the two boxes match.
-        pass1 = passNueva
-        If pass1 Is Nothing Then
+        ' passNueva holds the hash, and is Nothing unless the two boxes match.
+        If passNueva Is Nothing Then
             Label10.Visible = True
             Return
         End If
@@ -104,7 +103,7 @@ Public Class NuevoUsuario
                               "VALUES (@nombre,@apellidos,@email,@simbriefID,@vatsimID,@ivaoID,@country_id,@iso,@password); SELECT LAST_INSERT_ID()",
                               New MySqlParameter("@nombre", nombre), New MySqlParameter("@apellidos", apellidos), New MySqlParameter("@email", email),
                               New MySqlParameter("@simbriefID", idSimbrief), New MySqlParameter("@vatsimID", idVatsim), New MySqlParameter("@ivaoID", idIvao),
-                              New MySqlParameter("@country_id", countryID), New MySqlParameter("@iso", ISO), New MySqlParameter("@password", pass1)).ToString
+                              New MySqlParameter("@country_id", countryID), New MySqlParameter("@iso", ISO), New MySqlParameter("@password", passNueva)).ToString
         FunInicio()
         AbrirPanel(Of Inicio)()
         Me.Close()

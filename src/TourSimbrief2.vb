@@ -134,10 +134,8 @@ Public Class TourSimbrief2
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim userID As Integer = Variables.UserID
         Dim Matricula As String
         Dim Type As String = "IFR"
-        Dim Ofp_adnic As String
         Dim Selcal As String
         Dim Fin As String
         Dim idSimbrief As String
@@ -154,7 +152,6 @@ Public Class TourSimbrief2
             Exit Sub
         End If
         'Cogemos la aeronave de la BD
-        Ofp_adnic = Icao
         Matricula = dt(0)(0).ToString
         Selcal = dt(0)(1).ToString
         Fin = dt(0)(2).ToString
@@ -162,9 +159,6 @@ Public Class TourSimbrief2
         Aviones_cat_id = dt(0)(4).ToString
 
 
-        'Cambiamos los datos segun la salida.
-        Dim orig = origen
-        Dim dest = destino
         'Rellenamos los datos necesarios
         Dim units As String = "KGS"
         Dim contpct As String = "AUTO"
@@ -191,15 +185,14 @@ Public Class TourSimbrief2
         Dim depH = Fecha20.ToString("HH")
         Dim depM = Fecha20.ToString("mm")
 
-        Dim reg As String = Matricula
-        Dim ofp = Ofp_adnic
+        Dim ofp = Icao
         ' An airframe-specific id from flota replaces the ICAO type when it is not empty.
         If Not idSimbrief = "" Then
             ofp = idSimbrief
         End If
 
 
-        Dim link = "http://flightops.example/SydeRia/Simbrief.php?ops=1&idioma=es&userID=" & Variables.UserID & "&simbriefID=" & Variables.SimbriefID & "&vatsimID='" & Variables.VatsimID & "'&ivaoID=" & Variables.IvaoID & "&nivelUsuario=" & Variables.NivelUsuario & "&toursID=" & Variables.TourID & "&rutaTourID=" & Variables.RutaTourID & "&type=" & ofp & "&orig=" & orig & "&dest=" & dest & "&units=" & units & "&contpct=" & contpct & "&resvrule=" & resvrule & "&navlog=" & navlog & "&etops=" & etops & "&stepclimbs=" & stepclimbs & "&tlr=" & tlr & "&notams=" & notams & "&firnot=" & firnot & "&maps=" & maps & "&airline=" & airline & "&fltnum=" & fltnum & "&civalue=" & civalue & "&date=" & date2 & "&deph=" & depH & "&depm=" & depM & "&reg=" & reg & "&sesion=tour"
+        Dim link = "http://flightops.example/SydeRia/Simbrief.php?ops=1&idioma=es&userID=" & Variables.UserID & "&simbriefID=" & Variables.SimbriefID & "&vatsimID='" & Variables.VatsimID & "'&ivaoID=" & Variables.IvaoID & "&nivelUsuario=" & Variables.NivelUsuario & "&toursID=" & Variables.TourID & "&rutaTourID=" & Variables.RutaTourID & "&type=" & ofp & "&orig=" & origen & "&dest=" & destino & "&units=" & units & "&contpct=" & contpct & "&resvrule=" & resvrule & "&navlog=" & navlog & "&etops=" & etops & "&stepclimbs=" & stepclimbs & "&tlr=" & tlr & "&notams=" & notams & "&firnot=" & firnot & "&maps=" & maps & "&airline=" & airline & "&fltnum=" & fltnum & "&civalue=" & civalue & "&date=" & date2 & "&deph=" & depH & "&depm=" & depM & "&reg=" & Matricula & "&sesion=tour"
         Dim objProcess As New Process
         objProcess.StartInfo.FileName = link
         ' On .NET 6 Process.Start with UseShellExecute False cannot open a URL, so it must be True
