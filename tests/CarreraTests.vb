@@ -1,4 +1,4 @@
-''' <summary>The career and tour modes: jobs 12 to 15.</summary>
+''' <summary>The career and tour modes.</summary>
 Public Class CarreraTests
     Private Const Reserva = "SELECT tipo,n_vuelo,matricula,origen,destino,rutas_carreraID,toursID,rutaTourID FROM reserva WHERE userID = @p0"
 

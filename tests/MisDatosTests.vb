@@ -1,4 +1,4 @@
-''' <summary>Mis datos and its panels: jobs 5 to 8.</summary>
+''' <summary>Mis datos and its panels.</summary>
 Public Class MisDatosTests
     Private Function AbrirMisDatos() As MisDatos
         FormPrincipal.btnMisDatos.PerformClick()

@@ -1,4 +1,4 @@
-''' <summary>Registration of a new pilot: job 22.</summary>
+''' <summary>Registration of a new pilot.</summary>
 Public Class NuevoUsuarioTests
     <Fact>
     Public Sub SinPiloto_ElNuevoSeRegistraYSigueComoEl()

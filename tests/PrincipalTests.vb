@@ -1,6 +1,6 @@
 Imports System.Threading
 
-''' <summary>The main window and its menu: jobs 1 to 4 and 18 to 21.</summary>
+''' <summary>The main window and its menu.</summary>
 Public Class PrincipalTests
     Private Const Plan = "http://vuelos-ops.example/SydeRia/ofp.php?userID=1"
 

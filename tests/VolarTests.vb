@@ -1,4 +1,4 @@
-''' <summary>Volar and the free and event modes: jobs 9, 10, 11, 16 and 17.</summary>
+''' <summary>Volar and the free and event modes.</summary>
 Public Class VolarTests
     Private Const Reserva = "SELECT tipo,n_vuelo,matricula,origen,destino,eventosID FROM reserva WHERE userID = @p0"
 
